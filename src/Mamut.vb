@@ -204,13 +204,13 @@ Public Class Mamut
             Try
 
                 Dim rs As New ADODB.Recordset
-                Dim da As New OleDb.OleDbDataAdapter
+                Dim da As New RecordsetAdapter
 
                 ' Every query passes this same path and the same trailing arguments to
                 ' executequery. Keep them in step across methods.
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
 
-                ' This OleDbDataAdapter.Fill overload copies the ADO Recordset into a table of the
+                ' RecordsetAdapter.Fill copies the ADO Recordset into a table of the
                 ' DataSet.
                 da.Fill(mamutData, rs, Named)
 
@@ -253,7 +253,7 @@ Public Class Mamut
             Try
 
                 Dim rs As New ADODB.Recordset
-                Dim da As New OleDb.OleDbDataAdapter
+                Dim da As New RecordsetAdapter
                 Dim ds As New DataSet
 
                 rs = Instance.executequery(sql, RootPath & "customernumber.xls", "ADORS", 1)
@@ -293,7 +293,7 @@ Public Class Mamut
             Try
 
                 Dim rs As New ADODB.Recordset
-                Dim da As New OleDb.OleDbDataAdapter
+                Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
 
@@ -330,7 +330,7 @@ Public Class Mamut
             Try
 
                 Dim rs As New ADODB.Recordset
-                Dim da As New OleDb.OleDbDataAdapter
+                Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
 
@@ -367,7 +367,7 @@ Public Class Mamut
             Try
                 Log("FindContactIdByProject SQL = " & sql)
                 Dim rs As New ADODB.Recordset
-                Dim da As New OleDb.OleDbDataAdapter
+                Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
 
@@ -403,7 +403,7 @@ Public Class Mamut
 
             Try
                 Dim rs As New ADODB.Recordset
-                Dim da As New OleDb.OleDbDataAdapter
+                Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
 
@@ -439,7 +439,7 @@ Public Class Mamut
             Try
 
                 Dim rs As New ADODB.Recordset
-                Dim da As New OleDb.OleDbDataAdapter
+                Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
 
@@ -471,7 +471,7 @@ Public Class Mamut
             Try
 
                 Dim rs As New ADODB.Recordset
-                Dim da As New OleDb.OleDbDataAdapter
+                Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
 
@@ -500,7 +500,7 @@ Public Class Mamut
             Try
 
                 Dim rs As New ADODB.Recordset
-                Dim da As New OleDb.OleDbDataAdapter
+                Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
 
@@ -524,7 +524,7 @@ Public Class Mamut
         If Me.Connected Then
             Try
                 Dim rs As New ADODB.Recordset
-                Dim da As New OleDb.OleDbDataAdapter
+                Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
 
@@ -550,7 +550,7 @@ Public Class Mamut
 
             If Me.Connected Then
 
-                Dim da As OleDbDataAdapter
+                Dim da As RecordsetAdapter
                 Dim ds As DataSet
                 Dim str As String
                 Const loc As String = "PRODUCT"
@@ -563,7 +563,7 @@ Public Class Mamut
                 strloc = MamutTrim(Row.Cells(3).Value.ToString)
 
                 Dim rs As New ADODB.Recordset
-                da = New OleDb.OleDbDataAdapter
+                da = New RecordsetAdapter
 
                 str = "SELECT * FROM G_STORELINK WHERE FK_PRODUCT = '" & prodid.ToString & "' AND FK_STORE = '" & StoreId.ToString & "' AND LOCNAME='" & Replace(strloc, "'", "''") & "'"
                 Log("VALIDATE PRODUCT COUNT SQL: " & str)
@@ -615,7 +615,7 @@ Public Class Mamut
             Try
 
                 Dim rs As New ADODB.Recordset
-                Dim da As New OleDb.OleDbDataAdapter
+                Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
 
@@ -652,7 +652,7 @@ Public Class Mamut
             Try
 
                 Dim rs As New ADODB.Recordset
-                Dim da As New OleDb.OleDbDataAdapter
+                Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
 
@@ -685,7 +685,7 @@ Public Class Mamut
             Try
 
                 Dim rs As New ADODB.Recordset
-                Dim da As New OleDb.OleDbDataAdapter
+                Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
 
@@ -716,7 +716,7 @@ Public Class Mamut
             Try
                 Log("WAREHOUSE LOCATION SQL: " & sql)
                 Dim rs As New ADODB.Recordset
-                Dim da As New OleDb.OleDbDataAdapter
+                Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
 
@@ -746,7 +746,7 @@ Public Class Mamut
             Try
                 Log("WAREHOUSE LOCATION STOCK SQL: " & sql)
                 Dim rs As New ADODB.Recordset
-                Dim da As New OleDb.OleDbDataAdapter
+                Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
 
