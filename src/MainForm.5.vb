@@ -276,6 +276,7 @@ Partial Public Class MainForm
             Next
             ' The report is written even when no line produced a row, leaving only the header.
             Tools.SetFileContent(Tools.BakPath & "vareflytting" & "_" & Tools.DateTimeStampFile & ".csv", resultData)
+            ret = True
         Catch ex As Exception
             Tools.ExceptToLog(ex, "MainForm", "HandleStorageMove", "")
         End Try

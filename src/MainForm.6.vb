@@ -50,6 +50,7 @@ Partial Public Class MainForm
                                 CountLines += inp & ControlChars.CrLf
                             End If
                         Next
+                        HandleChunk = True
 
                     Else
                         Log("** LICENCE ** HT Telling ikke tilgjengelig")
@@ -73,7 +74,7 @@ Partial Public Class MainForm
     ''' id) changes.
     ''' </summary>
     Public Function HandleFile(ByVal inprogress As String) As Boolean
-        HandleFile = False
+        HandleFile = True
         Dim retval As Boolean = True
 
         Try
@@ -248,6 +249,7 @@ Partial Public Class MainForm
             End If
 
         Catch Ex As Exception
+            HandleFile = False
             ExceptToLog(Ex, "MainForm", "HandleFile", "")
         End Try
     End Function

@@ -34,7 +34,7 @@ Partial Public Class MainForm
       Dim fmt As String = Ini.ReadString(section, "FORMAT", "")
 
       For Each entry In entries
-        newForm = entry.Substring(formatDIR.Length)
+        newForm = Path.GetFileName(entry)
         ' Names are cut at the first dot, so a file with a dot in its name shows only the part
         ' before it.
         newForm = newForm.Substring(0, newForm.IndexOf("."))

@@ -8,6 +8,32 @@ Imports System.Reflection
 Public Module TestHelper
 
     ''' <summary>
+    ''' A company with two warehouses, products placed at locations, groups, prices, contacts, a
+    ''' seller, a project, an order (100) and a purchase order (500) with serial numbers.
+    ''' </summary>
+    Public Const Company As String =
+        "INSERT INTO g_system VALUES ('GBA Versjonsnummer', '0');" &
+        "INSERT INTO g_store VALUES (1, 'Hovedlager'), (2, 'Filial');" &
+        "INSERT INTO g_prodgroup VALUES (1, NULL, 'VERKTØY'), (2, 1, 'HAMMER'), (3, NULL, 'EL');" &
+        "INSERT INTO g_clisys (id, nr, descr) VALUES (193, 1, 'stk');" &
+        "INSERT INTO g_prod (pk_prodid, prodid, [desc], quantity, packunit, data21, data21b, eancode, communityprodid, useserial, inactive, defstoreid) VALUES " &
+        "(1, 'A100', 'Snekkerhammer med glassfiberskaft', 3, 1, 1, 2, '7040001', 'K-1', 0, 0, 1), (2, 'A200', 'Skrutrekker', 1, 1, 3, 0, '7040002', '', 0, 0, 1)," &
+        "(3, 'B300', 'Kappsag', 1, 1, 3, 0, '7040003', '', 1, 0, 1), (4, 'A900', 'Utgått', 1, 1, 0, 0, '', '', 0, 1, 1);" &
+        "INSERT INTO g_price (fk_product, pricein, priceout) VALUES (1, 50, 100), (2, 20, 40), (3, 10, 20);" &
+        "INSERT INTO g_storelink (pk_linkid, fk_product, fk_store, fk_location, storename, locname, stock) VALUES " &
+        "(1, 1, 1, 1, 'Hovedlager', 'H1', 10), (2, 1, 2, 3, 'Filial', 'F1', 2), (3, 2, 1, 1, 'Hovedlager', 'H1', 0), (4, 1, 1, 2, 'Hovedlager', 'H2', 5);" &
+        "INSERT INTO g_contac (contid, custid, name, cont) VALUES (1, '1001', 'Bygg AS', 1), (2, '1002', 'Byggmester Olsen', 1), (3, '1003', 'Bygg Lager', 0);" &
+        "INSERT INTO g_proj VALUES (1, 'P77 Tak');" &
+        "INSERT INTO g_projlnk VALUES (2, 1);" &
+        "INSERT INTO g_emp VALUES (5, 'Kari', 'KN');" &
+        "INSERT INTO g_order (linkid, orderid, contid, contname, reference, statusid) VALUES (1, 100, 1, 'Bygg AS', 'Ref1', 5200), (2, 101, 1, 'Bygg AS', '', 1100);" &
+        "INSERT INTO g_orderl (linkid, linenumber, fk_product, qtydeliv, storelinkid, prodprice) VALUES (1, 1, 1, 2, 1, 100), (1, 2, 2, 1, 3, 40), (2, 1, 1, 9, 1, 100);" &
+        "INSERT INTO g_purc VALUES (1, '500', 'Leverandør AS');" &
+        "INSERT INTO g_purcl (pk_purclid, fk_purc, fk_prod, fqty, ycurr_n, fk_storelink) VALUES (1, 1, 1, 3, 50, 1);" &
+        "INSERT INTO g_storemin VALUES (1, 7);" &
+        "INSERT INTO g_storeitem VALUES (7, 'B1', 'L1', 'SN1'), (7, 'B1', 'L1', 'SN2');"
+
+    ''' <summary>
     ''' Makes a new empty program folder, points Tools and the accounting stand-in at it and
     ''' creates the program's subfolders.
     ''' </summary>
