@@ -98,7 +98,8 @@ Public Module TestHelper
                                    For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
                                        If Not known.Contains(open) AndAlso open.Visible Then
                                            known.Add(open)
-                                           action(open)
+                                           Dim answered As Form = open
+                                           open.BeginInvoke(New Action(Sub() action(answered)))
                                        End If
                                    Next
                                End Sub
@@ -117,6 +118,10 @@ Public Module TestHelper
             End If
         Next
     End Sub
+
+    Public Function Named(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
+        Return CType(parent.Controls.Find(name, True)(0), T)
+    End Function
 
     Public Function AllControls(ByVal parent As Control) As List(Of Control)
         Dim list As New List(Of Control)
