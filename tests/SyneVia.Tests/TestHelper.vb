@@ -93,10 +93,13 @@ Public Module TestHelper
     ''' </summary>
     Public Function Answer(ByVal action As Action(Of Form)) As Timer
         Dim known As New List(Of Form)(Application.OpenForms.Cast(Of Form))
+        Dim seen As New List(Of Form)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If Not known.Contains(open) AndAlso open.Visible Then
+                                       If Not known.Contains(open) AndAlso open.Visible AndAlso Not seen.Contains(open) Then
+                                           seen.Add(open)
+                                       ElseIf Not known.Contains(open) AndAlso open.Visible Then
                                            known.Add(open)
                                            Dim answered As Form = open
                                            open.BeginInvoke(New Action(Sub() action(answered)))
@@ -118,6 +121,16 @@ Public Module TestHelper
             End If
         Next
     End Sub
+
+    ''' <summary>
+    ''' Answers the next file dialog with these files, as a user typing their names would.
+    ''' </summary>
+    Public Function ChooseFiles(ByVal ParamArray files() As String) As Timer
+        Return Answer(Sub(dialog)
+                          AllControls(dialog).Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First().Text = If(files.Length = 1, files(0), String.Join(" ", files.Select(Function(f) """" & f & """")))
+                          PressButton(dialog, If(AllControls(dialog).Any(Function(c) c.Text = "Save"), "Save", "Open"))
+                      End Sub)
+    End Function
 
     Public Function Named(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
         Return CType(parent.Controls.Find(name, True)(0), T)
