@@ -287,7 +287,7 @@ Partial Public Class MainForm
                                 remresult = "T;Lokasjon;Produkt;På Lager;Beskrivelse;Nytt Antall;Avvik;" & vbNewLine
                             End If
                             remresult = remresult & "T;" & RowData.Cells(3).Value.ToString & ";" & RowData.Cells(1).Value.ToString & ";" & RowData.Cells(4).Value.ToString & ";" & RowData.Cells(2).Value.ToString & ";" & RowData.Cells(5).Value.ToString & ";" & RowData.Cells(6).Value.ToString & ";" & vbNewLine
-                            CountGLines.Rows.Remove(RowData)
+                            CType(RowData.DataBoundItem, DataRowView).Delete()
                         End If
                         ProgressBar2.Value = i
                     Next 'End for all lines

@@ -125,12 +125,12 @@ Public Class PrintTests
             Click(form.Button3)
             Dim message As String = ""
             Dim timer As Timer = Answer(Sub(box)
-                                            message = String.Join(" ", AllControls(box).Select(Function(c) c.Text)) & box.Text
+                                            message = MessageText(box)
                                             PressButton(box, "OK")
                                         End Sub)
             Click(form.btnPrintProduct)
             timer.Stop()
-            Assert.Contains("Feil", message)
+            Assert.Contains("minst 1 rad", message)
             Assert.Same(form.pgPrintProduct, form.TabPages.SelectedTab)
         End Using
     End Sub

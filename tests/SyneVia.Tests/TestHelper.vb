@@ -132,6 +132,14 @@ Public Module TestHelper
                       End Sub)
     End Function
 
+    ''' <summary>
+    ''' The texts a message box shows: its caption and its message, which Mono's box draws itself.
+    ''' </summary>
+    Public Function MessageText(ByVal box As Form) As String
+        Return box.Text & " " & String.Join(" ", box.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).
+                                            Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) CStr(f.GetValue(box))))
+    End Function
+
     Public Function Named(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
         Return CType(parent.Controls.Find(name, True)(0), T)
     End Function
