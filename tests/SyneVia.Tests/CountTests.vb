@@ -45,14 +45,11 @@ Public Class CountTests
             Assert.Equal("A100,Snekkerhammer med glassfiberskaft,H1,10,8,-2,1,1 A200,Skrutrekker,H2,0,2,0,0,0", Grid(form))
 
             Named(Of ComboBox)(form, "WareHouseListSelect").SelectedIndex = 1
-            Dim message As String = ""
-            Dim timer As Timer = Answer(Sub(box)
-                                            message = MessageText(box)
-                                            PressButton(box, "OK")
-                                        End Sub)
+            Dim messages As New List(Of String)
+            Dim timer As Timer = ReadMessages(messages, "OK")
             Click(form.Button40)
             timer.Stop()
-            Assert.Contains("ikke validert", message)
+            Assert.Contains("ikke validert", messages.Single())
 
             Named(Of ComboBox)(form, "WareHouseListSelect").SelectedIndex = 0
             Click(form.Button41)

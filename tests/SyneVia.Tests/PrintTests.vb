@@ -123,14 +123,11 @@ Public Class PrintTests
         CreateCompany("Firma1", Company)
         Using form As MainForm = ConnectedForm("Firma1")
             Click(form.Button3)
-            Dim message As String = ""
-            Dim timer As Timer = Answer(Sub(box)
-                                            message = MessageText(box)
-                                            PressButton(box, "OK")
-                                        End Sub)
+            Dim messages As New List(Of String)
+            Dim timer As Timer = ReadMessages(messages, "OK")
             Click(form.btnPrintProduct)
             timer.Stop()
-            Assert.Contains("minst 1 rad", message)
+            Assert.Contains("minst 1 rad", messages.Single())
             Assert.Same(form.pgPrintProduct, form.TabPages.SelectedTab)
         End Using
     End Sub

@@ -45,11 +45,7 @@ Public Class ScannerTests
         NewRoot()
         CreateCompany("Firma1", Company)
         Using form As MainForm = ConnectedForm("Firma1")
-            Dim timer As Timer = Answer(Sub(dialog)
-                                            Named(Of ComboBox)(dialog, "comboBox1").Text = "Olsen"
-                                            Named(Of Button)(dialog, "Button1").PerformClick()
-                                            Named(Of Button)(dialog, "Button35").PerformClick()
-                                        End Sub)
+            Dim timer As Timer = PickContact("Olsen")
             Assert.True(form.HandleOffer("A100;2" & vbCrLf & "B300;1" & vbCrLf & "A200;1"))
             timer.Stop()
             Assert.Equal("2,1100", Query(form, "SELECT contid, statusid FROM g_order WHERE orderid = 102"))
@@ -104,11 +100,7 @@ Public Class ScannerTests
         CreateCompany("Firma1", Company)
         Using form As MainForm = ConnectedForm("Firma1")
             form._Licence.EnabledHTFileOffer = True
-            Dim timer As Timer = Answer(Sub(dialog)
-                                            Named(Of ComboBox)(dialog, "comboBox1").Text = "Olsen"
-                                            Named(Of Button)(dialog, "Button1").PerformClick()
-                                            Named(Of Button)(dialog, "Button35").PerformClick()
-                                        End Sub)
+            Dim timer As Timer = PickContact("Olsen")
             File.WriteAllText(Tools.HtPathTilbud & "tilbud.csv", "A100;2" & vbCrLf)
             form.txtHtPathOffer.Text = Tools.HtPathTilbud
             form.StartFileScanner()

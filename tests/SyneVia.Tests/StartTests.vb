@@ -33,6 +33,12 @@ Public Class StartTests
             Assert.Same(form.tmOther, form.TabMenu.SelectedTab)
             Click(form.Button15)
             Assert.Same(form.pgHtFile, form.TabPages.SelectedTab)
+            Dim messages As New List(Of String)
+            Dim timer As Timer = ReadMessages(messages, "No")
+            Click(form.Button1)
+            timer.Stop()
+            Assert.Contains("avslutte SyneVia", messages.Single())
+            Assert.False(form.IsDisposed)
         End Using
     End Sub
 

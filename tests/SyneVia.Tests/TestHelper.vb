@@ -140,6 +140,27 @@ Public Module TestHelper
                                             Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) CStr(f.GetValue(box))))
     End Function
 
+    ''' <summary>
+    ''' Collects the text of each message box that opens and answers it with the button given.
+    ''' </summary>
+    Public Function ReadMessages(ByVal messages As List(Of String), ByVal button As String) As Timer
+        Return Answer(Sub(box)
+                          messages.Add(MessageText(box))
+                          PressButton(box, button)
+                      End Sub)
+    End Function
+
+    ''' <summary>
+    ''' Answers ContactFinder: searches by part of a name and picks the first contact found.
+    ''' </summary>
+    Public Function PickContact(ByVal search As String) As Timer
+        Return Answer(Sub(dialog)
+                          Named(Of ComboBox)(dialog, "comboBox1").Text = search
+                          Named(Of Button)(dialog, "Button1").PerformClick()
+                          Named(Of Button)(dialog, "Button35").PerformClick()
+                      End Sub)
+    End Function
+
     Public Function Named(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
         Return CType(parent.Controls.Find(name, True)(0), T)
     End Function
