@@ -22,6 +22,9 @@ Public Class ScannerTests
             Dim errors As String = ErrorFiles()
             Assert.Contains("O;Kari;1001;;B300;1 - Produktet krever serienummer", errors)
             Assert.Contains("O;Kari;1001;;X9;1 - Ugyldig produkt", errors)
+            form.txtPrintOrderNumber.Text = "102"
+            Click(form.Button27)
+            Assert.Equal(2, CType(form.OrderPrintGrid.DataSource, DataTable).Rows.Count)
 
             Assert.True(form.HandleOrder("O;KN;;100;A200;4"))
             Assert.Equal("1,2 2,1 2,4", Query(form, "SELECT l.fk_product, l.qtydeliv FROM g_orderl l WHERE l.linkid = 1 ORDER BY l.linenumber"))
