@@ -102,7 +102,13 @@ Public Module TestHelper
                                        ElseIf Not known.Contains(open) AndAlso open.Visible Then
                                            known.Add(open)
                                            Dim answered As Form = open
-                                           open.BeginInvoke(New Action(Sub() action(answered)))
+                                           open.BeginInvoke(New Action(Sub()
+                                                                           Try
+                                                                               action(answered)
+                                                                           Catch
+                                                                               answered.Close()
+                                                                           End Try
+                                                                       End Sub))
                                        End If
                                    Next
                                End Sub
