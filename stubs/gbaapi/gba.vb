@@ -26,6 +26,7 @@ End Class
 Public Class gba
 
     Public Raiseexceptiononerror As Boolean = False
+    Private Const DecimalMark As String = "DECIMAL:"
     Friend Connection As SqliteConnection = Nothing
 
     ''' <summary>
@@ -46,7 +47,8 @@ Public Class gba
     End Function
 
     ''' <summary>
-    ''' T-SQL that SQLite lacks: CONVERT(DECIMAL(p,s),x) becomes ROUND(x,s), and bit columns
+    ''' T-SQL that SQLite lacks: CONVERT(DECIMAL(p,s),x) becomes x written with s decimals behind a
+    ''' mark, which executequery turns into a Decimal as the real system hands it on; bit columns
     ''' compared with 'True' or 'False' are compared with 1 or 0.
     ''' </summary>
     Friend Shared Function ToSqlite(ByVal sql As String) As String
@@ -61,7 +63,7 @@ Public Class gba
                 i += 1
             End While
             Dim expression As String = sql.Substring(m.Index + m.Length, i - 1 - m.Index - m.Length)
-            sql = sql.Substring(0, m.Index) & "ROUND(" & expression & "," & m.Groups(1).Value & ")" & sql.Substring(i)
+            sql = sql.Substring(0, m.Index) & "(CASE WHEN (" & expression & ") IS NULL THEN NULL ELSE '" & DecimalMark & "' || printf('%." & m.Groups(1).Value & "f', " & expression & ") END)" & sql.Substring(i)
             m = convert.Match(sql)
         End While
         Return Regex.Replace(sql, "\b(inactive|cont|useserial)\s*=\s*'(true|false)'", Function(b) b.Groups(1).Value & "=" & If(b.Groups(2).Value.ToLower = "true", "1", "0"), RegexOptions.IgnoreCase)
@@ -97,6 +99,10 @@ Public Class gba
                 While reader.Read()
                     Dim row(reader.FieldCount - 1) As Object
                     reader.GetValues(row)
+                    For i As Integer = 0 To row.Length - 1
+                        Dim text As String = TryCast(row(i), String)
+                        If text IsNot Nothing AndAlso text.StartsWith(DecimalMark) Then row(i) = Decimal.Parse(text.Substring(DecimalMark.Length), Globalization.CultureInfo.InvariantCulture)
+                    Next
                     rows.Add(row)
                 End While
                 rs.LoadRows(names, rows)
