@@ -24,18 +24,13 @@ Public Class PrintTests
         form.txtProdCopies.Text = copies
         form.prtFritext.Text = freetext
         Click(form.Button24)
-        For i As Integer = 1 To 100
-            Dim queue As Process = Process.Start(New ProcessStartInfo("lpstat", "-o Etikett") With {.RedirectStandardOutput = True, .UseShellExecute = False})
-            Dim pending As String = queue.StandardOutput.ReadToEnd()
-            queue.WaitForExit()
-            If pending.Trim = "" Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
+        WaitUntil(Function()
+                      Dim queue As Process = Process.Start(New ProcessStartInfo("lpstat", "-o Etikett") With {.RedirectStandardOutput = True, .UseShellExecute = False})
+                      Dim pending As String = queue.StandardOutput.ReadToEnd()
+                      queue.WaitForExit()
+                      Return pending.Trim = ""
+                  End Function, 100)
         Return File.ReadAllText(LabelFile)
-    End Function
-
-    Private Function Count(ByVal text As String, ByVal part As String) As Integer
-        Return (text.Length - text.Replace(part, "").Length) \ part.Length
     End Function
 
     <Fact>

@@ -88,11 +88,11 @@ Public Class ScannerTests
                                                    "A100;1", "A200;2", "V;Hovedlager;H1;Filial;F1;A100;1", "V;Hovedlager;H1;Filial;F1;A200;1", "T;H1;A100;5") & vbCrLf)
             Assert.False(form.HandleFile(file))
             Dim log As String = IO.File.ReadAllText(Tools.RootPath & "SyneVia.log")
-            Assert.Equal(2, log.Split({"HT Ordre ikke"}, StringSplitOptions.None).Length - 1)
-            Assert.Equal(1, log.Split({"HT Prosjekt ikke"}, StringSplitOptions.None).Length - 1)
-            Assert.Equal(1, log.Split({"HT Tilbud ikke"}, StringSplitOptions.None).Length - 1)
-            Assert.Equal(1, log.Split({"HT Vareflytt ikke"}, StringSplitOptions.None).Length - 1)
-            Assert.Equal(1, log.Split({"HT Telling ikke"}, StringSplitOptions.None).Length - 1)
+            Assert.Equal(2, Count(log, "HT Ordre ikke"))
+            Assert.Equal(1, Count(log, "HT Prosjekt ikke"))
+            Assert.Equal(1, Count(log, "HT Tilbud ikke"))
+            Assert.Equal(1, Count(log, "HT Vareflytt ikke"))
+            Assert.Equal(1, Count(log, "HT Telling ikke"))
             Assert.Empty(Directory.GetFiles(Tools.HtPathTelling))
         End Using
     End Sub
@@ -107,11 +107,7 @@ Public Class ScannerTests
             File.WriteAllText(Tools.HtPathTilbud & "tilbud.csv", "A100;2" & vbCrLf)
             form.txtHtPathOffer.Text = Tools.HtPathTilbud
             form.StartFileScanner()
-            For i As Integer = 1 To 300
-                If Directory.GetFiles(Tools.HtPathTilbud, "*.handled").Length > 0 Then Exit For
-                Threading.Thread.Sleep(100)
-                Application.DoEvents()
-            Next
+            WaitUntil(Function() Directory.GetFiles(Tools.HtPathTilbud, "*.handled").Length > 0, 300)
             form.StopFileScanner()
             timer.Stop()
             Assert.Single(Directory.GetFiles(Tools.HtPathTilbud, "tilbud.csv.*.handled"))
@@ -128,10 +124,7 @@ Public Class ScannerTests
             File.WriteAllText(Tools.HtPathTilbud & "telling.csv", "T;H1;A100;5" & vbCrLf & "T;H2;A200;2" & vbCrLf)
             File.WriteAllText(Tools.HtPathTilbud & "ordre.csv", "O;1;1001;100;A100;1" & vbCrLf)
             form.StartFileScanner()
-            For i As Integer = 1 To 300
-                If Directory.GetFiles(Tools.HtPathTilbud, "*.csv").Length = 0 AndAlso Directory.GetFiles(Tools.HtPathTilbud, "*.inprogress").Length = 0 Then Exit For
-                Threading.Thread.Sleep(100)
-            Next
+            WaitUntil(Function() Directory.GetFiles(Tools.HtPathTilbud, "*.csv").Length = 0 AndAlso Directory.GetFiles(Tools.HtPathTilbud, "*.inprogress").Length = 0, 300)
             form.StopFileScanner()
             Assert.Single(Directory.GetFiles(Tools.HtPathTilbud, "telling.csv.*.handled"))
             Assert.Single(Directory.GetFiles(Tools.HtPathTilbud, "ordre.csv.*.failed"))

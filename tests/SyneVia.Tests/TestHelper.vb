@@ -167,6 +167,25 @@ Public Module TestHelper
                       End Sub)
     End Function
 
+    ''' <summary>
+    ''' Waits in steps of 100 ms, at most the given number of steps, until the condition holds; the
+    ''' test thread's dialogs and timers keep running meanwhile.
+    ''' </summary>
+    Public Sub WaitUntil(ByVal condition As Func(Of Boolean), ByVal steps As Integer)
+        For i As Integer = 1 To steps
+            If condition() Then Exit For
+            Threading.Thread.Sleep(100)
+            Application.DoEvents()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' How many times part stands in text.
+    ''' </summary>
+    Public Function Count(ByVal text As String, ByVal part As String) As Integer
+        Return (text.Length - text.Replace(part, "").Length) \ part.Length
+    End Function
+
     Public Function Named(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
         Return CType(parent.Controls.Find(name, True)(0), T)
     End Function
