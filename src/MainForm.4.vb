@@ -98,9 +98,9 @@ Partial Public Class MainForm
                                     ' For "orders.csv" with i = 1, the in-progress name is the
                                     ' original path + DateString + "1.inprogress". The handled and
                                     ' failed names add a "." before DateString.
-                                    Dim FileNameInprogress As String = CurrentFileInfo.FullName.Replace(CurrentFileInfo.Extension, CurrentFileInfo.Extension & Tools.DateString & i.ToString & ".inprogress")
-                                    Dim FileNameHandled As String = CurrentFileInfo.FullName.Replace(CurrentFileInfo.Extension, CurrentFileInfo.Extension & "." & Tools.DateString & i.ToString & ".handled")
-                                    Dim FileNameFailed As String = CurrentFileInfo.FullName.Replace(CurrentFileInfo.Extension, CurrentFileInfo.Extension & "." & Tools.DateString & i.ToString & ".failed")
+                                    Dim FileNameInprogress As String = CurrentFileInfo.FullName & Tools.DateString & i.ToString & ".inprogress"
+                                    Dim FileNameHandled As String = CurrentFileInfo.FullName & "." & Tools.DateString & i.ToString & ".handled"
+                                    Dim FileNameFailed As String = CurrentFileInfo.FullName & "." & Tools.DateString & i.ToString & ".failed"
                                     ' Renaming before handling means later passes skip the file.
                                     ' If the writer still holds it, Move throws and the catch
                                     ' below ends this pass.

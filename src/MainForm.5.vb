@@ -190,7 +190,9 @@ Partial Public Class MainForm
                                                 ' gives 6 and 6. Moving 12 would give -2 and is
                                                 ' refused.
                                                 Dim fromLocationNewQty As Decimal = fromLocationOldQty - qtyToTransfer
-                                                Dim toLocationOldQty As Decimal = _Mamut.GetProductWarehouseLocationStock(toLocationId, toWarehouseId, productPKId)
+                                                ' At one and the same location the target starts
+                                                ' from the source's new stock.
+                                                Dim toLocationOldQty As Decimal = If(toLocationId = fromLocationId And toWarehouseId = fromWarehouseId, fromLocationNewQty, _Mamut.GetProductWarehouseLocationStock(toLocationId, toWarehouseId, productPKId))
                                                 Dim toLocationNewQty As Decimal = toLocationOldQty + qtyToTransfer
                                                 ' The source is written before the target, and the
                                                 ' target is written only if the source write
@@ -205,6 +207,7 @@ Partial Public Class MainForm
                                                             resultData &= count.ToString & ";" & productNumber & ";" & fromWarehouseName & ";" & fromLocationName & ";" & fromLocationOldQty.ToString & ";" & fromLocationNewQty.ToString & ";" & toWarehouseName & ";" & toLocationName & ";" & toLocationOldQty.ToString & ";" & toLocationNewQty.ToString & ";" & "VAREFLYTTING OK" & vbNewLine
                                                         Else
                                                             '7c. Flytt til feilet -> flytt fra må rulles tilbake, luk første objekt
+                                                            bjProduct.setstock(fromWarehouseId, fromLocationOldQty, -1, -1, fromLocationId)
                                                             resultData &= count.ToString & ";" & productNumber & ";" & fromWarehouseName & ";" & fromLocationName & ";" & fromLocationOldQty.ToString & ";" & fromLocationNewQty.ToString & ";" & toWarehouseName & ";" & toLocationName & ";" & toLocationOldQty.ToString & ";" & toLocationNewQty.ToString & ";" & "Klarte ikke å oppdatere lagerstatus på TilLokasjon" & vbNewLine
                                                         End If
                                                     Else
@@ -225,7 +228,9 @@ Partial Public Class MainForm
                                                 '4. Flytt først fra
                                                 Dim fromWarehouseOldQty As Decimal = bjProduct.getstock(fromWarehouseId)
                                                 Dim fromWarehouseNewQty As Decimal = fromWarehouseOldQty - qtyToTransfer
-                                                Dim toWarehouseOldQty As Decimal = bjProduct.getstock(toWarehouseId)
+                                                ' Within one warehouse the target starts from the
+                                                ' source's new stock, so the move leaves it as it was.
+                                                Dim toWarehouseOldQty As Decimal = If(toWarehouseId = fromWarehouseId, fromWarehouseNewQty, bjProduct.getstock(toWarehouseId))
                                                 ' Example: warehouse stock of 5 and 0 with a
                                                 ' transfer of 5 gives 0 and 5. A result of exactly 0
                                                 ' at the source is allowed.
@@ -239,6 +244,7 @@ Partial Public Class MainForm
                                                             resultData &= count.ToString & ";" & productNumber & ";" & fromWarehouseName & ";" & fromLocationName & ";" & fromWarehouseOldQty.ToString & ";" & fromWarehouseNewQty.ToString & ";" & toWarehouseName & ";" & toLocationName & ";" & toWarehouseOldQty.ToString & ";" & toWarehouseNewQty.ToString & ";" & "VAREFLYTTING OK (BARE LAGER)" & vbNewLine
                                                         Else
                                                             '7c. Flytt til feilet -> flytt fra må rulles tilbake, luk første objekt
+                                                            bjProduct.setstock(fromWarehouseId, fromWarehouseOldQty, -1, -1)
                                                             resultData &= count.ToString & ";" & productNumber & ";" & fromWarehouseName & ";" & fromLocationName & ";" & fromWarehouseOldQty.ToString & ";" & fromWarehouseNewQty.ToString & ";" & toWarehouseName & ";" & toLocationName & ";" & toWarehouseOldQty.ToString & ";" & toWarehouseNewQty.ToString & ";" & "Klarte ikke å oppdatere lagerstatus på TilLager" & vbNewLine
                                                         End If
                                                     Else

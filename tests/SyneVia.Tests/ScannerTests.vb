@@ -75,6 +75,17 @@ Public Class ScannerTests
             Assert.Contains("3;A100;Ukjent;;ikke sjekket;ikke satt;Hovedlager;H1;ikke sjekket;ikke satt;Lager ikke funnet", report)
             Assert.Contains("4;A100;Hovedlager;H1;ikke sjekket;ikke satt;Hovedlager;H2;ikke sjekket;ikke satt;Antall har ikke positiv verdi", report)
             Assert.Contains("1;A100;Hovedlager;;15;12;Filial;;2;5;VAREFLYTTING OK (BARE LAGER)", report)
+
+            ' Within one warehouse the whole-warehouse stock stays; a refused target write rolls the source back.
+            Assert.True(form.HandleStorageMove("V;Hovedlager;H1;Hovedlager;H2;A100;4"))
+            form._Mamut.ExecuteCommand("CREATE TRIGGER refuse BEFORE UPDATE ON g_storelink WHEN OLD.pk_linkid = 2 BEGIN SELECT RAISE(IGNORE); END")
+            Assert.True(form.HandleStorageMove("V;Hovedlager;;Filial;;A100;2"))
+            form.cbHtLok.Checked = True
+            Assert.True(form.HandleStorageMove("V;Hovedlager;H1;Filial;F1;A100;1" & vbCrLf & "V;Hovedlager;H1;Hovedlager;H1;A100;1"))
+            Assert.Equal("3 5 9", Query(form, "SELECT stock FROM g_storelink WHERE pk_linkid IN (1, 2, 4) ORDER BY pk_linkid"))
+            report = String.Join("", Directory.GetFiles(Tools.BakPath, "vareflytting_*.csv").Select(Function(f) File.ReadAllText(f)))
+            Assert.Contains("Klarte ikke å oppdatere lagerstatus på TilLager", report)
+            Assert.Contains("Klarte ikke å oppdatere lagerstatus på TilLokasjon", report)
         End Using
     End Sub
 
@@ -122,12 +133,12 @@ Public Class ScannerTests
             form.LoadSettings()
             form._Licence.EnabledHTFileCount = True
             File.WriteAllText(Tools.HtPathTilbud & "telling.csv", "T;H1;A100;5" & vbCrLf & "T;H2;A200;2" & vbCrLf)
-            File.WriteAllText(Tools.HtPathTilbud & "ordre.csv", "O;1;1001;100;A100;1" & vbCrLf)
+            File.WriteAllText(Tools.HtPathTilbud & "ordre", "O;1;1001;100;A100;1" & vbCrLf)
             form.StartFileScanner()
-            WaitUntil(Function() Directory.GetFiles(Tools.HtPathTilbud, "*.csv").Length = 0 AndAlso Directory.GetFiles(Tools.HtPathTilbud, "*.inprogress").Length = 0, 300)
+            WaitUntil(Function() Directory.GetFiles(Tools.HtPathTilbud, "*.csv").Length = 0 AndAlso Not File.Exists(Tools.HtPathTilbud & "ordre") AndAlso Directory.GetFiles(Tools.HtPathTilbud, "*.inprogress").Length = 0, 300)
             form.StopFileScanner()
             Assert.Single(Directory.GetFiles(Tools.HtPathTilbud, "telling.csv.*.handled"))
-            Assert.Single(Directory.GetFiles(Tools.HtPathTilbud, "ordre.csv.*.failed"))
+            Assert.Single(Directory.GetFiles(Tools.HtPathTilbud, "ordre.*.failed"))
             Dim counts As String = File.ReadAllText(Directory.GetFiles(Tools.HtPathTelling, "telling_*.inp").Single())
             Assert.Equal("T;H1;A100;5" & vbCrLf & "T;H2;A200;2" & vbCrLf, counts)
         End Using
