@@ -368,8 +368,8 @@ Partial Public Class MainForm
                         MyProd.Data21b = Prod.SubGroupId
                     End If
                 End If
-                'Webkat
-                MyProd.Webpicid = Nothing
+                'Webkat: only a new product starts without a web picture.
+                If PresentCode <> 1 Then MyProd.Webpicid = Nothing
                 ' A Save result other than 1, or any exception, leaves the result False and the
                 ' row is coloured as failed.
                 If MyProd.Save = 1 Then
@@ -540,9 +540,9 @@ Partial Public Class MainForm
                     If SubGrp >= 0 Then
                         fSubGrp = MyFields(SubGrp).ToString.Trim
                     End If
-                    ' Lines without a product number are skipped, including the empty text after a
-                    ' final line break.
-                    If fPrNum <> "" Then
+                    ' The header line, which gave the mapping its labels, and lines without a
+                    ' product number are skipped, including the empty text after a final line break.
+                    If fPrNum <> "" And lineCnt > 1 Then
                         Dim pPriceIn As Decimal = -1
                         Dim pPriceOut As Decimal = -1
                         Dim pCntUnit As Decimal = -1

@@ -25,11 +25,11 @@ Public Class Product
     ''' Loads the product with that product number: 1 when found, 0 when not.
     ''' </summary>
     Public Function [Get](ByVal number As String) As Integer
-        Using cmd = Api.Command("SELECT p.pk_prodid, p.prodid, p.[desc], p.eancode, p.data21, p.data21b, pr.pricein, pr.priceout FROM g_prod p " &
+        Using cmd = Api.Command("SELECT p.pk_prodid, p.prodid, p.[desc], p.eancode, p.data21, p.data21b, pr.pricein, pr.priceout, p.webpicid FROM g_prod p " &
                                 "LEFT OUTER JOIN g_price pr ON pr.fk_product = p.pk_prodid AND pr.price_to IS NULL WHERE p.prodid = @p0", number)
             Using reader = cmd.ExecuteReader()
                 If Not reader.Read() Then Return 0
-                Dim values(7) As Object
+                Dim values(8) As Object
                 reader.GetValues(values)
                 For i As Integer = 0 To 7
                     If IsDBNull(values(i)) Then values(i) = If(i < 4, CObj(""), CObj(0))
@@ -42,6 +42,7 @@ Public Class Product
                 Data21b = CInt(values(5))
                 Pricein = CDec(values(6))
                 Priceout = CDec(values(7))
+                Webpicid = If(IsDBNull(values(8)), Nothing, values(8))
             End Using
         End Using
         Return 1
@@ -56,6 +57,7 @@ Public Class Product
         Priceout = 0
         Data21 = 0
         Data21b = 0
+        Webpicid = Nothing
         Return 1
     End Function
 
@@ -64,7 +66,7 @@ Public Class Product
             Api.Scalar("INSERT INTO g_prod (prodid) VALUES (@p0)", Prodid)
             PkProdid = CInt(Api.Scalar("SELECT last_insert_rowid()"))
         End If
-        Api.Scalar("UPDATE g_prod SET prodid = @p0, [desc] = @p1, eancode = @p2, data21 = @p3, data21b = @p4 WHERE pk_prodid = @p5", Prodid, Desc, Eancode, Data21, Data21b, PkProdid)
+        Api.Scalar("UPDATE g_prod SET prodid = @p0, [desc] = @p1, eancode = @p2, data21 = @p3, data21b = @p4, webpicid = @p6 WHERE pk_prodid = @p5", Prodid, Desc, Eancode, Data21, Data21b, PkProdid, Webpicid)
         If Api.Scalar("SELECT 1 FROM g_price WHERE fk_product = @p0 AND price_to IS NULL", PkProdid) Is Nothing Then
             Api.Scalar("INSERT INTO g_price (fk_product, pricein, priceout) VALUES (@p0, @p1, @p2)", PkProdid, Pricein, Priceout)
         Else

@@ -4,6 +4,7 @@ Imports System.Drawing
 Public Class ImportTests
 
     Private Const ImportFile As String =
+        "Produktnummer;EAN;Beskrivelse;Pris inn;Pris ut;Gruppe;Undergruppe" & vbCrLf &
         "A100;7049999;Ny hammer;55,5;120;VERKTØY;HAMMER" & vbCrLf &
         "N1;7041111;Skiftenøkkel;30;60,50;verktøy;TANG" & vbCrLf &
         ";;Uten nummer;1;2;;" & vbCrLf &
@@ -18,7 +19,7 @@ Public Class ImportTests
         Click(form.Button31)
         timer.Stop()
         Assert.Same(form.pgProdMapping, form.TabPages.SelectedTab)
-        Assert.Equal("A100", form.pcol1.Text)
+        Assert.Equal("Produktnummer", form.pcol1.Text)
         Dim mapping() As String = {"PRODUKTNUMMER", "EAN-KODE", "BESKRIVELSE", "PRIS INN", "PRIS UT", "GRUPPE", "UNDERGRUPPE"}
         For i As Integer = 0 To mapping.Length - 1
             Named(Of ComboBox)(form, "cbpi" & (i + 1).ToString).Text = mapping(i)
@@ -62,10 +63,12 @@ Public Class ImportTests
             Assert.Equal(ColorTranslator.FromHtml("#fdd197"), form.ImportLines.Rows(1).DefaultCellStyle.BackColor)
             Assert.Equal(ColorTranslator.FromHtml("#fdd197"), form.ImportLines.Rows(2).DefaultCellStyle.BackColor)
 
+            form._Mamut.ExecuteCommand("UPDATE g_prod SET webpicid = 7 WHERE prodid = 'A100'")
             form.btnProdImpUpdate.Enabled = True
             Dim timer As Timer = Answer(Sub(box) PressButton(box, "Yes"))
             Click(form.btnProdImpUpdate)
             timer.Stop()
+            Assert.Equal("7", form._Mamut.ExecSql("SELECT webpicid FROM g_prod WHERE prodid = 'A100'", "W").Tables(0).Rows(0)(0).ToString)
             For row As Integer = 0 To 2
                 Assert.Equal(Color.PaleGreen, form.ImportLines.Rows(row).DefaultCellStyle.ForeColor)
             Next
