@@ -39,8 +39,9 @@ Partial Public Class MainForm
             If openFileDialog1.FileNames.Length > 0 Then
 
                 Temp = ""
+                ' A CR after each file keeps its last line apart from the next file's first.
                 For Each myStream In openFileDialog1.FileNames
-                    Temp &= GetFileContent(myStream)
+                    Temp &= GetFileContent(myStream) & ControlChars.Cr
                 Next
 
                 ' The split is on CR only, and LF is stripped from each line afterwards, so both
@@ -58,7 +59,7 @@ Partial Public Class MainForm
 
                     ' Field 0 is the record marker and is not read; fields 1 to 3 are location,
                     ' product number and count. This is the same layout the .inp save writes.
-                    If Data.Length >= 3 Then
+                    If Data.Length >= 4 Then
                         Dim LinePartLocation As String = Data(1).Trim
                         Dim LinePartProductNumber As String = Data(2).Trim
                         ' A count that cannot be parsed is taken as zero rather than dropping the
@@ -205,6 +206,7 @@ Partial Public Class MainForm
             CountValidated = True
             Exit Sub
         Catch ex As Exception
+            ExceptToLog(ex, "MainForm", "ValidateCount", "")
         End Try
     End Sub
 
@@ -350,6 +352,7 @@ Partial Public Class MainForm
 
             End If
         Catch ex As Exception
+            ExceptToLog(ex, "MainForm", "SaveCount", "")
         End Try
     End Sub
 
@@ -392,6 +395,7 @@ Partial Public Class MainForm
 
                         End If
                     Catch ex As Exception
+                        ExceptToLog(ex, "MainForm", "SaveCountFile", "")
                     End Try
                 Case 2
                     Try
@@ -425,6 +429,7 @@ Partial Public Class MainForm
 
                         End If
                     Catch ex As Exception
+                        ExceptToLog(ex, "MainForm", "SaveCountReport", "")
                     End Try
             End Select
 
