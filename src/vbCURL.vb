@@ -170,6 +170,11 @@ Public Class vbCURL
 
             Next
 
+            ' The last boundary closes the body: "--" takes the place of its line break.
+            Content.SetLength(Content.Length - 2)
+            buff = Encoding.ASCII.GetBytes("--" & ControlChars.CrLf)
+            Content.Write(buff, 0, buff.Length)
+
             Content.Position = 0
             DebugMemStream(Content)
             Return Content.Length

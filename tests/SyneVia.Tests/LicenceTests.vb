@@ -31,6 +31,7 @@ Public Class LicenceTests
             timer.Stop()
             Assert.Contains("http://h3.licence.example/", server.LastRequest)
             Assert.Contains("name=""_pin"";" & vbCrLf & vbCrLf & "4711", server.LastRequest)
+            Assert.Matches("boundary=(\S+)[\s\S]*\r\n--\1--\r\n$", server.LastRequest)
             Assert.Equal(LicenceServer.Server.Refusal, form.txtLicence.Text)
             Assert.False(form._Licence.Valid)
         End Using
