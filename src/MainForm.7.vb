@@ -488,7 +488,7 @@ Partial Public Class MainForm
 
         ' Single quotes are doubled so the number stays inside the SQL string literal. Only orders
         ' with one of the listed STATUSID values are returned.
-        Dim w As String = " AND o.ORDERID='" & txtPrintOrderNumber.Text.Replace("*", "%").Replace("'", "''") & "' AND (STATUSID=5200 OR STATUSID=5300 OR STATUSID=5500 OR STATUSID=5600 OR STATUSID=5700)"
+        Dim w As String = " AND o.ORDERID LIKE '" & txtPrintOrderNumber.Text.Replace("*", "%").Replace("'", "''") & "' AND (STATUSID=5200 OR STATUSID=5300 OR STATUSID=5500 OR STATUSID=5600 OR STATUSID=5700)"
         q = q.Replace("{WHERE}", w)
         Tools.Log("PRINT ORDER: " & q)
 
@@ -551,7 +551,7 @@ Partial Public Class MainForm
         BestPrintGrid.DataSource = Nothing
         Dim q As String = "SELECT gp.[pk_prodid] as DBIndex, CAST(ol.[FQTY] AS BIGINT) as Antall, gp.[prodid] as ProduktNummer, gp.[desc] as ProduktBeskrivelse, gp.[note] as Notat, gp.[salenote] as SalgsNotat, gp.[technote] as TekniskNotat, gp.[prodnote] as ProduktNotat, gp.[weight] as Vekt, gp.[volume] as Volum, gc.[descr] as Enhet, gg.[description] as Gruppe, sg.[description] as UnderGruppe, gp.[eancode] as EAN, sum(sl.[stock]) as PåLager, sum(sl.[fromvendor]) as FraLeverandør, sum(sl.[tocustomers]) as TilKunde, sl2.[storename] as StandardLager, sl2.[locname] as StandardLokasjon, CONVERT(DECIMAL(10,2),ol.[YCURR_N]) as Pris, CONVERT(DECIMAL(10,2),ol.[YCURR_INPRICE]) as InnPris, CONVERT(DECIMAL(10,2),ol.[YSUM_N]) as KostPris, o.PURCHASEID as BestillingsNummer, o.CVENDNAME as LevNavn " & wks & "FROM G_PURC o left outer join G_PURCL ol on ol.FK_PURC=o.PK_PURCID AND ol.FK_PROD > 0 left outer join g_prod gp on gp.PK_PRODID=ol.FK_PROD left outer join g_clisys gc on gc.nr=gp.packunit and (gc.id=193 or (gc.id = 402 and gp.packunit = 0)) left outer join g_prodgroup gg on gg.pk_id=gp.data21 left outer join g_prodgroup sg on sg.pk_id=gp.data21B left outer join g_storelink sl on sl.fk_product = gp.pk_prodid " & bra & "left outer join g_price pr on pr.fk_product=gp.pk_prodid AND pr.price_to IS NULL " & wkj & "where gp.inactive = 'False' {WHERE} group by gp.pk_prodid,gp.[prodid],gp.[desc],gp.[note], gp.[salenote],gp.[technote],gp.[prodnote],gp.[weight], gp.[volume],ol.[FQTY],gp.[eancode], gp.[usestore], gc.[descr],gp.[data21],gp.[data21B],gg.[description], sg.[description],gp.[timestamp], gp.[uselot], gp.[useserial], pr.[pricein],pr.[pricecost],pr.[profit], sl2.[storename],sl2.[locname], pr.[priceout],pr.[cost], pr.[recout],pr.[recprofit], o.PURCHASEID, o.CVENDNAME,ol.YCURR_N,ol.YCURR_INPRICE,ol.YSUM_N" & wkg
 
-        Dim w As String = " AND o.PURCHASEID='" & txtPrintBestNumber.Text.Replace("*", "%").Replace("'", "''") & "'"
+        Dim w As String = " AND o.PURCHASEID LIKE '" & txtPrintBestNumber.Text.Replace("*", "%").Replace("'", "''") & "'"
         q = q.Replace("{WHERE}", w)
 
         Dim dsExport As DataSet = _Mamut.ExecSql(q, "BestProduct")

@@ -60,9 +60,12 @@ Public Class Mamut
             ' Reconnects only when a setting in the ini file differs from the cached value, or
             ' when not connected. With unchanged settings, repeated calls do nothing and return
             ' False.
-            If ini.ReadString("MAMUT", "SERVER", "") <> Me._Server Or ini.ReadString("MAMUT", "INSTANCE", "") <> Me._Instance Or ini.ReadString("MAMUT", "SYSTEMBASE", "") <> Me._SysBase _
+            If ini.ReadString("MAMUT", "SERVER", "") <> Me._Server Or ini.ReadString("MAMUT", "INSTANCE", "MAMUT") <> Me._Instance Or ini.ReadString("MAMUT", "SYSTEMBASE", "") <> Me._SysBase _
                 Or ini.ReadString("MAMUT", "CLIENTBASE", "") <> Me._CliBase Or Me.Connected = False Then
 
+                ' Cleared before the attempt, as in the other overload, so that a failed attempt
+                ' is retried.
+                Me.Connected = False
                 Me._Server = ini.ReadString("MAMUT", "SERVER", "")
                 ' When the ini file has no INSTANCE key, "MAMUT" is used.
                 Me._Instance = ini.ReadString("MAMUT", "INSTANCE", "MAMUT")
@@ -596,7 +599,7 @@ Public Class Mamut
 
             End If
         Catch ex As Exception
-
+            Log("!! #Exception:Mamut:ValidateCountProductRow >> " & ex.Message)
         End Try
         Return result
     End Function
