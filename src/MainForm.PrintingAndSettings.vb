@@ -69,7 +69,7 @@ Partial Public Class MainForm
   ''' <summary>
   ''' PrintJobSection picks both the INI section and the template folder used when printing.
   ''' </summary>
-  Private Sub Button23_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrintProduct.Click
+  Private Sub btnPrintProduct_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrintProduct.Click
     Try
 
       PrintRows = GetSelected(ExportProductGrid)
@@ -441,7 +441,7 @@ Partial Public Class MainForm
 
   '################# FRA ORDRE
 
-  Private Sub Button26_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrintOrder.Click
+  Private Sub btnPrintOrder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrintOrder.Click
     Try
 
       PrintRows = GetSelected(OrderPrintGrid)
@@ -577,7 +577,7 @@ Partial Public Class MainForm
     End Try
   End Sub
 
-  Private Sub Button31_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrintBest.Click
+  Private Sub btnPrintBest_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrintBest.Click
     Try
 
       PrintRows = GetSelected(BestPrintGrid)

@@ -44,7 +44,7 @@ Partial Public Class MainForm
         ShowPage("pgAbout")
     End Sub
 
-    Private Sub Button36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fsStart.Click
+    Private Sub fsStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fsStart.Click
         SaveSettings()
         StartFileScanner()
     End Sub
@@ -84,7 +84,7 @@ Partial Public Class MainForm
         StopFileScanner()
     End Sub
 
-    Private Sub Button36_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button36.Click
+    Private Sub Button36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button36.Click
         SaveSettings()
         ' Settings are reloaded straight after saving so the form shows the stored values before
         ' validation runs.
@@ -116,7 +116,7 @@ Partial Public Class MainForm
         Me.pcol14.Text = ""
     End Sub
 
-    Private Sub Button31_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button31.Click
+    Private Sub Button31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button31.Click
         Try
             ' Unbinding first clears the previous import from the grid before a new file is
             ' picked.
@@ -204,7 +204,7 @@ Partial Public Class MainForm
         End Try
     End Function
 
-    Private Sub Button26_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
+    Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
         Try
             Dim cnt As Integer
             Dim importLineCnt As Integer
@@ -384,7 +384,7 @@ Partial Public Class MainForm
         Return returnValue
     End Function
 
-    Private Sub Button37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProdImpUpdate.Click
+    Private Sub btnProdImpUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProdImpUpdate.Click
         Try
             If MsgBox("Vi anbefaler at du kjører backup av Mamut før du kjører denne type oppgradering." & Tools.Crlf & "Vil du fortsette oppdateringen?", MsgBoxStyle.YesNo, "Oppdatering av Mamut") = MsgBoxResult.Yes Then
                 Dim cnt As Integer
@@ -615,7 +615,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub ComboBox12_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbpi11.SelectedIndexChanged
+    Private Sub cbpi11_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbpi11.SelectedIndexChanged
 
     End Sub
 
@@ -631,7 +631,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub Button23_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
+    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
         Try
             If IO.Directory.Exists(txtHtPathWarehouse.Text) Then
                 FBD.SelectedPath = txtHtPathWarehouse.Text
@@ -655,7 +655,7 @@ Partial Public Class MainForm
         ShowPage("pgConfig2")
     End Sub
 
-    Private Sub Button37_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button37.Click
+    Private Sub Button37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button37.Click
         ' Reloading after the save makes validation run on the stored settings, not on unsaved
         ' edits.
         SaveSettings()
