@@ -5,12 +5,6 @@ Imports ADODB
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-    Private WithEvents WareHouseListSelect As System.Windows.Forms.ComboBox
-
-#End Region
-
     Public Sub StartFileScanner()
         If FileScanStarted = False Then
             FileScanStarted = True
@@ -34,9 +28,6 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Sub DoNothing()
-
-    End Sub
     ''' <summary>
     ''' Runs on the FileScanner thread and loops until that thread is aborted. The folder path and
     ''' delimiter are read from the form's text boxes on every pass.
@@ -67,14 +58,12 @@ Partial Public Class MainForm
                             Case "INPROGRESS"
 
                             Case "FAILED"
-                                DoNothing()
+
                             Case Else
                                 ' i counts the files taken in this pass. It goes into the new
                                 ' names so that two files renamed within the same DateString still
                                 ' get distinct names.
                                 i += 1
-                                Starts = CurrentFileInfo.Length
-                                Stopps = Starts
                                 Modified = True
                                 ' Stability check of up to 11 rounds. Each round compares the
                                 ' length before and after a 1 s sleep. On the first equal pair it
@@ -134,9 +123,7 @@ Partial Public Class MainForm
             ' Splitting on CR alone leaves the LF at the start of each following line. The
             ' per-field Trim removes it.
             Dim Lines() As String = buffer.Split(Chr(13))
-            Dim Orderid As String = ""
             Dim Angivelse() As String
-            Dim ContactNumber As String = ""
             Dim sError As String = ""
             Dim SellerNumber As String
             Dim ProjectName As String
@@ -152,20 +139,18 @@ Partial Public Class MainForm
                 FirmaID = _Mamut.FindContactIdByProject(ProjectName, ProsjektNummer)
                 Dim FinnesFraFor As Integer = 0
                 Dim APIError As Integer
-                Dim XTEError As String = ""
                 Tools.Log("Ordre kunde: " & FirmaID.ToString)
                 SellerNumber = Angivelse(1).Trim
-                Dim VeriFyedSellerNumber As Integer
+                Dim VerifiedSellerNumber As Integer
                 If FirmaID > 0 Then
                     Tools.Log("Ordre kunde finnes: " & FirmaID.ToString)
                     Dim ProjectOrder = _Mamut.Instance.createorderobject(False)
                     ProjectOrder.NewInit(_Mamut.Instance)
-                    APIError = 0
                     APIError = ProjectOrder.CreateNew(FirmaID)
                     ' A result above zero counts as success.
                     If APIError > 0 Then
-                        VeriFyedSellerNumber = _Mamut.VeriFySellerId(SellerNumber)
-                        If VeriFyedSellerNumber > 0 And FinnesFraFor <= 0 Then ProjectOrder.Emp = VeriFyedSellerNumber
+                        VerifiedSellerNumber = _Mamut.VerifySellerId(SellerNumber)
+                        If VerifiedSellerNumber > 0 And FinnesFraFor <= 0 Then ProjectOrder.Emp = VerifiedSellerNumber
                         If ProsjektNummer > 0 Then
                             Try
                                 ProjectOrder.Data14 = ProsjektNummer
@@ -208,8 +193,6 @@ Partial Public Class MainForm
                         ProjectOrder.Save(False)
                         ' An Orderid above zero is the only sign that Save stored the order.
                         If ProjectOrder.Orderid > 0 Then
-                            Orderid = ProjectOrder.Orderid.ToString
-                            Dim bakOk As Boolean = cbHtPathBak.Checked
                             result = True
                         End If
                     Else
@@ -217,14 +200,13 @@ Partial Public Class MainForm
                         For Each Line In Lines
                             sError &= Line & " - Klarte ikke å opprette ordre" & vbCrLf
                         Next
-                        Dim bakOk As Boolean = cbHtPathBak.Checked
                     End If
                 End If
             End If
             If sError.Length > 0 Then
                 ' Both handlers write to the "ordre_" prefix, so the timestamp alone separates
                 ' their error files.
-                Tools.SetFileContent(Tools.FeilPath & "ordre" & "_" & Tools.DateTimeStampFile & ".err", sError)
+                Tools.SetFileContent(Tools.FeilPath & "ordre_" & Tools.DateTimeStampFile & ".err", sError)
             End If
         Catch ex As Exception
             Tools.ExceptToLog(ex, "MainForm", "HandleProject", "")
@@ -240,7 +222,6 @@ Partial Public Class MainForm
         Dim result As Boolean = False
         Try
             Dim Lines() As String = buffer.Split(Chr(13))
-            Dim Orderid As String = ""
             Dim ContactNumber As String
             Dim sError As String = ""
             Dim EmpID As Integer
@@ -276,7 +257,7 @@ Partial Public Class MainForm
                         APIError = Order.CreateNew(FirmaID)
                     End If
                     If APIError > 0 Then
-                        EmpID = _Mamut.VeriFySellerId(SellerNumber)
+                        EmpID = _Mamut.VerifySellerId(SellerNumber)
                         ' The seller is set only on new orders, so an existing order keeps its
                         ' employee.
                         If EmpID > 0 And OrderNumber <= 0 Then Order.Emp = EmpID
@@ -306,20 +287,17 @@ Partial Public Class MainForm
                         Next
                         Order.Save(False)
                         If Order.Orderid > 0 Then
-                            Orderid = Order.Orderid.ToString
-                            Dim bakOk As Boolean = cbHtPathBak.Checked
                             result = True
                         End If
                     Else
                         For Each Line In Lines
                             sError &= Line & " - Klarte ikke å opprette ordre" & vbCrLf
                         Next
-                        Dim bakOk As Boolean = cbHtPathBak.Checked
                     End If
                 End If
             End If
             If sError.Length > 0 Then
-                Tools.SetFileContent(Tools.FeilPath & "ordre" & "_" & Tools.DateTimeStampFile & ".err", sError)
+                Tools.SetFileContent(Tools.FeilPath & "ordre_" & Tools.DateTimeStampFile & ".err", sError)
             End If
         Catch ex As Exception
             Tools.ExceptToLog(ex, "MainForm", "HandleOrder", "")

@@ -75,4 +75,5 @@ Partial Class MainForm
     Friend WithEvents txtCountLineCount As System.Windows.Forms.TextBox
     Friend WithEvents Label41 As System.Windows.Forms.Label
     Friend WithEvents Label42 As System.Windows.Forms.Label
+    Private WithEvents WareHouseListSelect As System.Windows.Forms.ComboBox
 End Class

@@ -18,7 +18,6 @@ Partial Public Class MainForm
         Try
             Dim Lines() As String = buffer.Split(ControlChars.Cr)
             Dim msg As String = ""
-            Dim orderNumber As String = ""
             If Lines.Length > 0 Then
                 ' Split is given a String where a Char is expected, so VB uses only the first
                 ' character of the delimiter text.
@@ -39,8 +38,7 @@ Partial Public Class MainForm
                 If contactId > 0 Then
                     Dim myOrder As Object = _Mamut.Instance.createorderobject(False)
                     myOrder.NewInit(_Mamut.Instance)
-                    Dim createOrderResult As Integer = 0
-                    createOrderResult = myOrder.CreateNew(contactId)
+                    Dim createOrderResult As Integer = myOrder.CreateNew(contactId)
 
                     If createOrderResult > 0 Then
                         '4. Lag ordrene
@@ -79,10 +77,7 @@ Partial Public Class MainForm
                         ' An Orderid above zero is the only sign that Save succeeded. The status
                         ' update below needs that id, so it must stay after Save.
                         If myOrder.Orderid > 0 Then
-                            orderNumber = myOrder.Orderid.ToString
                             _Mamut.ExecuteCommand("UPDATE G_ORDER SET STATUSID=1100 WHERE ORDERID=" & myOrder.Orderid.ToString)
-                            If cbHtPathBak.Checked Then
-                            End If
                             ret = True
                         End If
                     Else
@@ -90,15 +85,13 @@ Partial Public Class MainForm
                         For Each line As String In Lines
                             msg &= line & " - Klarte ikke å opprette tilbud" & vbNewLine
                         Next
-                        If cbHtPathBak.Checked Then
-                        End If
                     End If
                 End If
             End If
             ' The error file is written only when there is something to report. This also happens
             ' after a successful save that had failed lines.
             If msg.Length > 0 Then
-                Tools.SetFileContent(Tools.FeilPath & "tilbud" & "_" & Tools.DateTimeStampFile & ".err", msg)
+                Tools.SetFileContent(Tools.FeilPath & "tilbud_" & Tools.DateTimeStampFile & ".err", msg)
             End If
         Catch ex As Exception
             Tools.ExceptToLog(ex, "MainForm", "HandleOrder", "")
@@ -114,7 +107,6 @@ Partial Public Class MainForm
         Dim ret As Boolean = False
         Try
             Dim Lines() As String = buffer.Split(ControlChars.Cr)
-            Dim msg As String = ""
             ' Counts every line, including short ones that produce no row, so the Linje column
             ' matches the line's position in the file, starting at 1.
             Dim count As Integer = 0
@@ -142,22 +134,18 @@ Partial Public Class MainForm
                     Dim fromWarehouseId As Integer = _Mamut.GetProductWarehouseID(fromWarehouseName, productPKId)
                     'fromWarehouseId =0 -> ikke godkjent lager
                     Dim fromLocationId As Integer = 0
-                    Dim fromLocationApproved As Boolean = False
                     ' An empty location name or an unknown warehouse leaves the location id at 0.
                     ' In location mode that ends as "Lokasjon ikke godkjent".
                     If fromLocationName <> "" And fromWarehouseId > 0 Then
                         fromLocationId = _Mamut.GetProductWarehouseLocationID(fromLocationName, fromWarehouseId, productPKId)
                         'fromLocationId = 0 -> ikke godkjent lokasjon
-                        fromLocationApproved = True
                     End If
                     Dim toWarehouseId As Integer = _Mamut.GetProductWarehouseID(toWarehouseName, productPKId)
                     'toWarehouseId =0 -> ikke godkjent lager
                     Dim toLocationId As Integer = 0
-                    Dim toLocationApproved As Boolean = False
                     If toLocationName <> "" And toWarehouseId > 0 Then
                         toLocationId = _Mamut.GetProductWarehouseLocationID(toLocationName, toWarehouseId, productPKId)
                         'toLocationId = 0 -> ikke godkjent lokasjon
-                        toLocationApproved = True
                     End If
                     ' Checks run in a fixed order: quantity, both warehouses, serial number,
                     ' product lookup, and then locations or stock. Only the first failure is
@@ -281,7 +269,7 @@ Partial Public Class MainForm
                 End If
             Next
             ' The report is written even when no line produced a row, leaving only the header.
-            Tools.SetFileContent(Tools.BakPath & "vareflytting" & "_" & Tools.DateTimeStampFile & ".csv", resultData)
+            Tools.SetFileContent(Tools.BakPath & "vareflytting_" & Tools.DateTimeStampFile & ".csv", resultData)
             ret = True
         Catch ex As Exception
             Tools.ExceptToLog(ex, "MainForm", "HandleStorageMove", "")

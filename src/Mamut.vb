@@ -638,7 +638,7 @@ Public Class Mamut
         Return ret
     End Function
 
-    Public Function VeriFySellerId(ByVal num As String) As Integer
+    Public Function VerifySellerId(ByVal num As String) As Integer
         Dim result As DataSet = New DataSet()
         Dim ret As Integer = 0
         Dim sql As String = ""
@@ -668,7 +668,7 @@ Public Class Mamut
 
                 End If
             Catch ex As Exception
-                Log("!! #Exception:Mamut:VeriFySellerId >> " & ex.Message)
+                Log("!! #Exception:Mamut:VerifySellerId >> " & ex.Message)
             End Try
         End If
         Log("Seller out: " & ret.ToString())
@@ -700,7 +700,7 @@ Public Class Mamut
 
                 End If
             Catch ex As Exception
-                Log("!! #Exception:Mamut:VeriFySellerId >> " & ex.Message)
+                Log("!! #Exception:Mamut:VerifySellerId >> " & ex.Message)
             End Try
         End If
         Return ret
@@ -731,7 +731,7 @@ Public Class Mamut
 
                 End If
             Catch ex As Exception
-                Log("!! #Exception:Mamut:VeriFySellerId >> " & ex.Message)
+                Log("!! #Exception:Mamut:VerifySellerId >> " & ex.Message)
             End Try
         End If
         Return ret
