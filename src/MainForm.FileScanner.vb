@@ -122,7 +122,7 @@ Partial Public Class MainForm
         Try
             ' Splitting on CR alone leaves the LF at the start of each following line. The
             ' per-field Trim removes it.
-            Dim Lines() As String = buffer.Split(Chr(13))
+            Dim Lines() As String = buffer.Split(ControlChars.Cr)
             Dim Angivelse() As String
             Dim sError As String = ""
             Dim SellerNumber As String
@@ -221,7 +221,7 @@ Partial Public Class MainForm
     Public Function HandleOrder(ByVal buffer As String) As Boolean
         Dim result As Boolean = False
         Try
-            Dim Lines() As String = buffer.Split(Chr(13))
+            Dim Lines() As String = buffer.Split(ControlChars.Cr)
             Dim ContactNumber As String
             Dim sError As String = ""
             Dim EmpID As Integer

@@ -141,8 +141,8 @@ Partial Public Class MainForm
 
       ' The chosen format and printer are saved before printing, so they are preselected next time
       ' even if the job is cancelled below.
-      Ini.Write(PrintJobSection, "FORMAT", FormatBox.Text.ToString())
-      Ini.Write(PrintJobSection, "PRINTER", PrinterBox.Text.ToString())
+      Ini.Write(PrintJobSection, "FORMAT", FormatBox.Text)
+      Ini.Write(PrintJobSection, "PRINTER", PrinterBox.Text)
 
       ' This folder mapping must stay identical to the one in LoadFormats, or the listed format
       ' will not be found.
@@ -166,8 +166,7 @@ Partial Public Class MainForm
 
       Dim currentRowText As String = ""
       Dim currentRow As Integer = 0
-      Dim totalRows As Integer = 0
-      totalRows = PrintRows.Count
+      Dim totalRows As Integer = PrintRows.Count
 
       ' The check counts selected rows, not labels. Copies per row are not included in the 1000.
       If totalRows > 1000 Then
@@ -476,15 +475,14 @@ Partial Public Class MainForm
 
         ShowMessage("Henter data")
 
-        Dim bra As String = ""
         ' sl2 joins the order line's own store link for Lager/Lokasjon. sl is summed over all
         ' store links of the product for the stock columns.
-        bra = "left outer join g_storelink sl2 on sl2.pk_linkid = ol.STORELINKID "
+        Dim storeLinkJoin As String = "left outer join g_storelink sl2 on sl2.pk_linkid = ol.STORELINKID "
         OrderPrintGrid.DataSource = Nothing
 
         ' DBIndex must stay first and Antall second, because printing uses column 1 as the copy
         ' count.
-        Dim q As String = "SELECT gp.[pk_prodid] as DBIndex, CAST(ol.[qtydeliv] AS BIGINT) as Antall, gp.[prodid] as ProduktNummer, gp.[desc] as ProduktBeskrivelse, gp.[note] as Notat, gp.[salenote] as SalgsNotat, gp.[technote] as TekniskNotat, gp.[prodnote] as ProduktNotat, gp.[weight] as Vekt, gp.[volume] as Volum, gc.[descr] as Enhet, gg.[description] as Gruppe, sg.[description] as UnderGruppe, gp.[eancode] as EAN, sum(sl.[stock]) as PåLager, sum(sl.[fromvendor]) as FraLeverandør, sum(sl.[tocustomers]) as TilKunde, sl2.[storename] as Lager, sl2.[locname] as Lokasjon, CONVERT(DECIMAL(10,2),ol.[sum_b]) as SumPris1,CONVERT(DECIMAL(10,2),ol.[prodinprice]) as SumPris2,CONVERT(DECIMAL(10,2),ol.[curr_sum]) as SumPris3,o.ORDERID as OrdreNummer, o.CONTNAME as KundeNavn, o.REFERENCE as KundeRef, ol.LINENUMBER as Linjenummer, CONVERT(DECIMAL(10,2),ol.[prodprice]) as Pris1, CONVERT(DECIMAL(10,2),ol.[prodcost]) as Pris2, CONVERT(DECIMAL(10,2),ol.[prodinprice]) as Pris3, CONVERT(DECIMAL(10,2),ol.[curr_price]) as Pris4, CONVERT(DECIMAL(10,2),ol.[curr_discount]) as Pris5, CONVERT(DECIMAL(10,2),ol.[curr_vat]) as Pris6, CONVERT(DECIMAL(10,2),ol.[curr_sum]) as Pris7, CONVERT(DECIMAL(10,2),pr.[priceout]) as Pris8, ol.PRODMEMO as OrdrelinjeTekst FROM G_ORDER o left outer join G_ORDERL ol on ol.LINKID=o.LINKID AND ol.FK_PRODUCT > 0 left outer join g_prod gp on gp.PK_PRODID=ol.FK_PRODUCT left outer join g_clisys gc on gc.nr=gp.packunit and (gc.id=193 or (gc.id = 402 and gp.packunit = 0)) left outer join g_prodgroup gg on gg.pk_id=gp.data21 left outer join g_prodgroup sg on sg.pk_id=gp.data21B left outer join g_storelink sl on sl.fk_product = gp.pk_prodid " & bra & "left outer join g_price pr on pr.fk_product=gp.pk_prodid AND pr.price_to IS NULL where gp.inactive = 'False' {WHERE} group by gp.pk_prodid,gp.[prodid],gp.[desc],gp.[note], gp.[salenote],gp.[technote],gp.[prodnote],gp.[weight], gp.[volume],ol.[QTYDELIV],gp.[eancode], gp.[usestore], gc.[descr],gp.[data21],gp.[data21B],gg.[description], sg.[description],gp.[timestamp], gp.[uselot], gp.[useserial], pr.[pricein],pr.[pricecost],pr.[profit], sl2.[storename],sl2.[locname], pr.[priceout],pr.[cost], pr.[recout],pr.[recprofit], o.ORDERID, o.CONTNAME, o.REFERENCE, ol.LINENUMBER,ol.SUM_B,ol.prodinprice,ol.curr_sum, ol.prodprice,ol.prodcost,ol.prodinprice,ol.curr_price,ol.curr_discount,ol.curr_vat,ol.curr_sum,ol.prodmemo "
+        Dim q As String = "SELECT gp.[pk_prodid] as DBIndex, CAST(ol.[qtydeliv] AS BIGINT) as Antall, gp.[prodid] as ProduktNummer, gp.[desc] as ProduktBeskrivelse, gp.[note] as Notat, gp.[salenote] as SalgsNotat, gp.[technote] as TekniskNotat, gp.[prodnote] as ProduktNotat, gp.[weight] as Vekt, gp.[volume] as Volum, gc.[descr] as Enhet, gg.[description] as Gruppe, sg.[description] as UnderGruppe, gp.[eancode] as EAN, sum(sl.[stock]) as PåLager, sum(sl.[fromvendor]) as FraLeverandør, sum(sl.[tocustomers]) as TilKunde, sl2.[storename] as Lager, sl2.[locname] as Lokasjon, CONVERT(DECIMAL(10,2),ol.[sum_b]) as SumPris1,CONVERT(DECIMAL(10,2),ol.[prodinprice]) as SumPris2,CONVERT(DECIMAL(10,2),ol.[curr_sum]) as SumPris3,o.ORDERID as OrdreNummer, o.CONTNAME as KundeNavn, o.REFERENCE as KundeRef, ol.LINENUMBER as Linjenummer, CONVERT(DECIMAL(10,2),ol.[prodprice]) as Pris1, CONVERT(DECIMAL(10,2),ol.[prodcost]) as Pris2, CONVERT(DECIMAL(10,2),ol.[prodinprice]) as Pris3, CONVERT(DECIMAL(10,2),ol.[curr_price]) as Pris4, CONVERT(DECIMAL(10,2),ol.[curr_discount]) as Pris5, CONVERT(DECIMAL(10,2),ol.[curr_vat]) as Pris6, CONVERT(DECIMAL(10,2),ol.[curr_sum]) as Pris7, CONVERT(DECIMAL(10,2),pr.[priceout]) as Pris8, ol.PRODMEMO as OrdrelinjeTekst FROM G_ORDER o left outer join G_ORDERL ol on ol.LINKID=o.LINKID AND ol.FK_PRODUCT > 0 left outer join g_prod gp on gp.PK_PRODID=ol.FK_PRODUCT left outer join g_clisys gc on gc.nr=gp.packunit and (gc.id=193 or (gc.id = 402 and gp.packunit = 0)) left outer join g_prodgroup gg on gg.pk_id=gp.data21 left outer join g_prodgroup sg on sg.pk_id=gp.data21B left outer join g_storelink sl on sl.fk_product = gp.pk_prodid " & storeLinkJoin & "left outer join g_price pr on pr.fk_product=gp.pk_prodid AND pr.price_to IS NULL where gp.inactive = 'False' {WHERE} group by gp.pk_prodid,gp.[prodid],gp.[desc],gp.[note], gp.[salenote],gp.[technote],gp.[prodnote],gp.[weight], gp.[volume],ol.[QTYDELIV],gp.[eancode], gp.[usestore], gc.[descr],gp.[data21],gp.[data21B],gg.[description], sg.[description],gp.[timestamp], gp.[uselot], gp.[useserial], pr.[pricein],pr.[pricecost],pr.[profit], sl2.[storename],sl2.[locname], pr.[priceout],pr.[cost], pr.[recout],pr.[recprofit], o.ORDERID, o.CONTNAME, o.REFERENCE, ol.LINENUMBER,ol.SUM_B,ol.prodinprice,ol.curr_sum, ol.prodprice,ol.prodcost,ol.prodinprice,ol.curr_price,ol.curr_discount,ol.curr_vat,ol.curr_sum,ol.prodmemo "
 
         ' Single quotes are doubled so the number stays inside the SQL string literal. Only orders
         ' with one of the listed STATUSID values are returned.
@@ -533,23 +531,22 @@ Partial Public Class MainForm
     Try
       If Not IsNothing(_Mamut) Then
         ShowMessage("Henter data")
-        Dim bra As String = ""
-        bra = "left outer join g_storelink sl2 on sl2.PK_LINKID=ol.FK_STORELINK "
-        Dim wks As String = ""
-        Dim wkj As String = ""
-        Dim wkg As String = ""
+        Dim storeLinkJoin As String = "left outer join g_storelink sl2 on sl2.PK_LINKID=ol.FK_STORELINK "
+        Dim serialColumns As String = ""
+        Dim serialJoin As String = ""
+        Dim serialGroupBy As String = ""
         ' Serial mode appends BATCHID, LOTID and SERIAL as [DATA24] to [DATA26], so earlier
-        ' placeholders keep their numbers. The extra join can return one row per stored item. wkg
-        ' must group by the same three columns, because the query aggregates with sum.
+        ' placeholders keep their numbers. The extra join can return one row per stored item.
+        ' serialGroupBy must group by the same three columns, because the query aggregates with sum.
         If cbSerial.Checked Then
-          wks = ", s.RESBATCHID as BATCHID, s.LOTID as LOTID, s.SERIALNR as SERIAL "
-          wkj = "LEFT OUTER JOIN G_STOREMIN i ON i.FK_PURCLINE=ol.PK_PURCLID LEFT OUTER JOIN G_STOREITEM s ON s.FK_MINFOIN=i.FK_MINFO "
-          wkg = ", s.RESBATCHID,s.LOTID,s.SERIALNR "
+          serialColumns = ", s.RESBATCHID as BATCHID, s.LOTID as LOTID, s.SERIALNR as SERIAL "
+          serialJoin = "LEFT OUTER JOIN G_STOREMIN i ON i.FK_PURCLINE=ol.PK_PURCLID LEFT OUTER JOIN G_STOREITEM s ON s.FK_MINFOIN=i.FK_MINFO "
+          serialGroupBy = ", s.RESBATCHID,s.LOTID,s.SERIALNR "
         End If
 
         ' The grid is cleared first, so a failed fetch leaves it empty.
         BestPrintGrid.DataSource = Nothing
-        Dim q As String = "SELECT gp.[pk_prodid] as DBIndex, CAST(ol.[FQTY] AS BIGINT) as Antall, gp.[prodid] as ProduktNummer, gp.[desc] as ProduktBeskrivelse, gp.[note] as Notat, gp.[salenote] as SalgsNotat, gp.[technote] as TekniskNotat, gp.[prodnote] as ProduktNotat, gp.[weight] as Vekt, gp.[volume] as Volum, gc.[descr] as Enhet, gg.[description] as Gruppe, sg.[description] as UnderGruppe, gp.[eancode] as EAN, sum(sl.[stock]) as PåLager, sum(sl.[fromvendor]) as FraLeverandør, sum(sl.[tocustomers]) as TilKunde, sl2.[storename] as StandardLager, sl2.[locname] as StandardLokasjon, CONVERT(DECIMAL(10,2),ol.[YCURR_N]) as Pris, CONVERT(DECIMAL(10,2),ol.[YCURR_INPRICE]) as InnPris, CONVERT(DECIMAL(10,2),ol.[YSUM_N]) as KostPris, o.PURCHASEID as BestillingsNummer, o.CVENDNAME as LevNavn " & wks & "FROM G_PURC o left outer join G_PURCL ol on ol.FK_PURC=o.PK_PURCID AND ol.FK_PROD > 0 left outer join g_prod gp on gp.PK_PRODID=ol.FK_PROD left outer join g_clisys gc on gc.nr=gp.packunit and (gc.id=193 or (gc.id = 402 and gp.packunit = 0)) left outer join g_prodgroup gg on gg.pk_id=gp.data21 left outer join g_prodgroup sg on sg.pk_id=gp.data21B left outer join g_storelink sl on sl.fk_product = gp.pk_prodid " & bra & "left outer join g_price pr on pr.fk_product=gp.pk_prodid AND pr.price_to IS NULL " & wkj & "where gp.inactive = 'False' {WHERE} group by gp.pk_prodid,gp.[prodid],gp.[desc],gp.[note], gp.[salenote],gp.[technote],gp.[prodnote],gp.[weight], gp.[volume],ol.[FQTY],gp.[eancode], gp.[usestore], gc.[descr],gp.[data21],gp.[data21B],gg.[description], sg.[description],gp.[timestamp], gp.[uselot], gp.[useserial], pr.[pricein],pr.[pricecost],pr.[profit], sl2.[storename],sl2.[locname], pr.[priceout],pr.[cost], pr.[recout],pr.[recprofit], o.PURCHASEID, o.CVENDNAME,ol.YCURR_N,ol.YCURR_INPRICE,ol.YSUM_N" & wkg
+        Dim q As String = "SELECT gp.[pk_prodid] as DBIndex, CAST(ol.[FQTY] AS BIGINT) as Antall, gp.[prodid] as ProduktNummer, gp.[desc] as ProduktBeskrivelse, gp.[note] as Notat, gp.[salenote] as SalgsNotat, gp.[technote] as TekniskNotat, gp.[prodnote] as ProduktNotat, gp.[weight] as Vekt, gp.[volume] as Volum, gc.[descr] as Enhet, gg.[description] as Gruppe, sg.[description] as UnderGruppe, gp.[eancode] as EAN, sum(sl.[stock]) as PåLager, sum(sl.[fromvendor]) as FraLeverandør, sum(sl.[tocustomers]) as TilKunde, sl2.[storename] as StandardLager, sl2.[locname] as StandardLokasjon, CONVERT(DECIMAL(10,2),ol.[YCURR_N]) as Pris, CONVERT(DECIMAL(10,2),ol.[YCURR_INPRICE]) as InnPris, CONVERT(DECIMAL(10,2),ol.[YSUM_N]) as KostPris, o.PURCHASEID as BestillingsNummer, o.CVENDNAME as LevNavn " & serialColumns & "FROM G_PURC o left outer join G_PURCL ol on ol.FK_PURC=o.PK_PURCID AND ol.FK_PROD > 0 left outer join g_prod gp on gp.PK_PRODID=ol.FK_PROD left outer join g_clisys gc on gc.nr=gp.packunit and (gc.id=193 or (gc.id = 402 and gp.packunit = 0)) left outer join g_prodgroup gg on gg.pk_id=gp.data21 left outer join g_prodgroup sg on sg.pk_id=gp.data21B left outer join g_storelink sl on sl.fk_product = gp.pk_prodid " & storeLinkJoin & "left outer join g_price pr on pr.fk_product=gp.pk_prodid AND pr.price_to IS NULL " & serialJoin & "where gp.inactive = 'False' {WHERE} group by gp.pk_prodid,gp.[prodid],gp.[desc],gp.[note], gp.[salenote],gp.[technote],gp.[prodnote],gp.[weight], gp.[volume],ol.[FQTY],gp.[eancode], gp.[usestore], gc.[descr],gp.[data21],gp.[data21B],gg.[description], sg.[description],gp.[timestamp], gp.[uselot], gp.[useserial], pr.[pricein],pr.[pricecost],pr.[profit], sl2.[storename],sl2.[locname], pr.[priceout],pr.[cost], pr.[recout],pr.[recprofit], o.PURCHASEID, o.CVENDNAME,ol.YCURR_N,ol.YCURR_INPRICE,ol.YSUM_N" & serialGroupBy
 
         Dim w As String = " AND o.PURCHASEID LIKE '" & txtPrintBestNumber.Text.Replace("*", "%").Replace("'", "''") & "'"
         q = q.Replace("{WHERE}", w)

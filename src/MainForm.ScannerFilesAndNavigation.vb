@@ -12,9 +12,6 @@ Partial Public Class MainForm
     Public Function HandleChunk(ByVal mode As String, ByVal buffer As String) As Boolean
         HandleChunk = False
         Try
-            Dim puffer As String = buffer
-            Dim name As String = ""
-            Dim orgname As String = ""
             Select Case mode
                 Case "O" ' Ordre
                     If _Licence.EnabledHTFileOrder Then
@@ -92,7 +89,6 @@ Partial Public Class MainForm
             chunks = content.Split(ControlChars.Cr)
 
             Dim currHead As String = ""
-            Dim oldchunk As String = ""
             Dim orderid As String = ""
             Dim projectid As String = ""
             Dim puffer As String = ""
@@ -292,7 +288,6 @@ Partial Public Class MainForm
 
                     o = _Mamut.Instance.CreateOrderObject(False)
                     o.NewInit(_Mamut.Instance)
-                    orderno = 0
                     orderno = o.CreateNew(contact)
 
                     If orderno > 0 Then
@@ -341,7 +336,7 @@ Partial Public Class MainForm
                         Next
 
                         If cbHtPathBak.Checked Then
-                            SetFileContent(BakPath & "na" & "_" & DateTimeStampFile() & ".bak", orgpuffer)
+                            SetFileContent(BakPath & "na_" & DateTimeStampFile() & ".bak", orgpuffer)
                         End If
                     End If
 
@@ -499,72 +494,71 @@ Partial Public Class MainForm
         Try
             If Not (IsNothing(_Mamut)) Then
                 ShowMessage("Henter data")
-                Dim sql As String = ""
+                Dim storeLinkJoin As String = ""
                 ' With multi-location, every active storage link joins, giving one row per
                 ' location. PåLager and the other sums in each row still cover all of the
                 ' product's links. Without it, only the default location joins.
                 If cbMultiLocation.Checked Then
-                    sql = "left outer join g_storelink sl2 on sl2.fk_product = gp.pk_prodid AND sl2.inactive=0 "
+                    storeLinkJoin = "left outer join g_storelink sl2 on sl2.fk_product = gp.pk_prodid AND sl2.inactive=0 "
                 Else
-                    sql = "left outer join g_storelink sl2 on sl2.fk_product = gp.pk_prodid AND sl2.fk_location = gp.defstoreid "
+                    storeLinkJoin = "left outer join g_storelink sl2 on sl2.fk_product = gp.pk_prodid AND sl2.fk_location = gp.defstoreid "
                 End If
                 ExportProductGrid.DataSource = Nothing
                 ' {WHERE} is replaced by the filters below, each starting with " AND". PrisMVA is
                 ' priceout × 1.25, so 100.00 gives 125.00. Only price rows with no price_to date
                 ' are joined.
-                Dim sql1 As String = "SELECT gp.[pk_prodid] as DBIndex, CAST(gp.[quantity] AS BIGINT) as Antall, gp.[prodid] as ProduktNummer, gp.[desc] as ProduktBeskrivelse, gp.[note] as Notat, gp.[salenote] as SalgsNotat, gp.[technote] as TekniskNotat, gp.[prodnote] as ProduktNotat, gp.[weight] as Vekt, gp.[volume] as Volum, gc.[descr] as Enhet, (CASE WHEN gp.FK_PARENT > 0 THEN pgg.[description] ELSE gg.[description] END) as Gruppe, (CASE WHEN gp.FK_PARENT > 0 THEN psg.[description] ELSE sg.[description] END) as UnderGruppe, gp.[eancode] as EAN, sum(sl.[stock]) as PåLager, sum(sl.[fromvendor]) as FraLeverandør, sum(sl.[tocustomers]) as TilKunde, sl2.[storename] as StandardLager, sl2.[locname] as StandardLokasjon, CONVERT(DECIMAL(10,2),pr.[priceout]) as Pris, CONVERT(DECIMAL(10,2),pr.[pricein]) as InnPris, CONVERT(DECIMAL(10,2),pr.[pricecost]) as KostPris, CONVERT(DECIMAL(10,2),(pr.[priceout] * 1.25)) as PrisMVA, gc2.DESCR as ProduktType from g_prod gp left outer join g_clisys gc on gc.nr=gp.packunit and (gc.id=193 or (gc.id = 402 and gp.packunit = 0)) left outer join g_clisys gc2 on gc2.nr=gp.data121 AND gc2.id=121 left outer join g_prod pp on pp.pk_prodid=gp.fk_parent left outer join g_prodgroup gg on gg.pk_id=gp.data21 left outer join g_prodgroup sg on sg.pk_id=gp.data21B left outer join g_prodgroup pgg on pgg.pk_id=pp.data21 left outer join g_prodgroup psg on psg.pk_id=pp.data21B left outer join g_storelink sl on sl.fk_product = gp.pk_prodid " & sql & "left outer join g_price pr on pr.fk_product=gp.pk_prodid AND pr.price_to IS NULL where gp.inactive = 'False' {WHERE}group by gp.pk_prodid,gp.[prodid],gp.[desc],gp.[note], gp.[salenote],gp.[technote],gp.[prodnote],gp.[weight], gp.[volume],gp.[quantity],gp.[eancode], gp.[usestore], gc.[descr],gp.[data21],gp.[data21B],gg.[description], sg.[description],pgg.[description],psg.[description],gp.[timestamp], gp.[uselot], gp.[useserial], pr.[pricein],pr.[pricecost],pr.[profit], sl2.[storename],sl2.[locname], pr.[priceout],pr.[cost], pr.[recout],pr.[recprofit], gc2.DESCR,gp.FK_PARENT "
-                Dim wh As String = ""
-                Dim sl As String = ""
+                Dim sql As String = "SELECT gp.[pk_prodid] as DBIndex, CAST(gp.[quantity] AS BIGINT) as Antall, gp.[prodid] as ProduktNummer, gp.[desc] as ProduktBeskrivelse, gp.[note] as Notat, gp.[salenote] as SalgsNotat, gp.[technote] as TekniskNotat, gp.[prodnote] as ProduktNotat, gp.[weight] as Vekt, gp.[volume] as Volum, gc.[descr] as Enhet, (CASE WHEN gp.FK_PARENT > 0 THEN pgg.[description] ELSE gg.[description] END) as Gruppe, (CASE WHEN gp.FK_PARENT > 0 THEN psg.[description] ELSE sg.[description] END) as UnderGruppe, gp.[eancode] as EAN, sum(sl.[stock]) as PåLager, sum(sl.[fromvendor]) as FraLeverandør, sum(sl.[tocustomers]) as TilKunde, sl2.[storename] as StandardLager, sl2.[locname] as StandardLokasjon, CONVERT(DECIMAL(10,2),pr.[priceout]) as Pris, CONVERT(DECIMAL(10,2),pr.[pricein]) as InnPris, CONVERT(DECIMAL(10,2),pr.[pricecost]) as KostPris, CONVERT(DECIMAL(10,2),(pr.[priceout] * 1.25)) as PrisMVA, gc2.DESCR as ProduktType from g_prod gp left outer join g_clisys gc on gc.nr=gp.packunit and (gc.id=193 or (gc.id = 402 and gp.packunit = 0)) left outer join g_clisys gc2 on gc2.nr=gp.data121 AND gc2.id=121 left outer join g_prod pp on pp.pk_prodid=gp.fk_parent left outer join g_prodgroup gg on gg.pk_id=gp.data21 left outer join g_prodgroup sg on sg.pk_id=gp.data21B left outer join g_prodgroup pgg on pgg.pk_id=pp.data21 left outer join g_prodgroup psg on psg.pk_id=pp.data21B left outer join g_storelink sl on sl.fk_product = gp.pk_prodid " & storeLinkJoin & "left outer join g_price pr on pr.fk_product=gp.pk_prodid AND pr.price_to IS NULL where gp.inactive = 'False' {WHERE}group by gp.pk_prodid,gp.[prodid],gp.[desc],gp.[note], gp.[salenote],gp.[technote],gp.[prodnote],gp.[weight], gp.[volume],gp.[quantity],gp.[eancode], gp.[usestore], gc.[descr],gp.[data21],gp.[data21B],gg.[description], sg.[description],pgg.[description],psg.[description],gp.[timestamp], gp.[uselot], gp.[useserial], pr.[pricein],pr.[pricecost],pr.[profit], sl2.[storename],sl2.[locname], pr.[priceout],pr.[cost], pr.[recout],pr.[recprofit], gc2.DESCR,gp.FK_PARENT "
+                Dim filters As String = ""
+                Dim pattern As String = ""
                 If Not (txtProdFrom.Text = "") Then
                     ' A range is used when To is filled in and differs from From. The comparison
                     ' is on strings, so "10" sorts before "9". Otherwise From is a LIKE pattern,
                     ' so "AB*" becomes LIKE 'AB%'.
                     If Not (txtProdTo.Text = txtProdFrom.Text) And Not (txtProdTo.Text = "") Then
-                        wh &= " AND (gp.[prodid] >= '" & txtProdFrom.Text.Replace("'", "''") & "' AND gp.[prodid] <= '" & txtProdTo.Text.Replace("'", "''") & "')"
+                        filters &= " AND (gp.[prodid] >= '" & txtProdFrom.Text.Replace("'", "''") & "' AND gp.[prodid] <= '" & txtProdTo.Text.Replace("'", "''") & "')"
                     Else
-                        sl = txtProdFrom.Text
-                        sl = sl.Replace("*", "%")
-                        wh &= " AND gp.[prodid] LIKE '" & sl.Replace("'", "''") & "'"
+                        pattern = txtProdFrom.Text
+                        pattern = pattern.Replace("*", "%")
+                        filters &= " AND gp.[prodid] LIKE '" & pattern.Replace("'", "''") & "'"
                     End If
                 End If
                 If Not (txtProdGroup.Text = "") Then
-                    sl = txtProdGroup.Text
-                    sl = sl.Replace("*", "%")
+                    pattern = txtProdGroup.Text
+                    pattern = pattern.Replace("*", "%")
                     ' This filters on the product's own group, while the Gruppe column shows the
                     ' parent's group for products with FK_PARENT > 0.
-                    wh &= " AND gg.[description] LIKE '" & sl.Replace("'", "''") & "'"
+                    filters &= " AND gg.[description] LIKE '" & pattern.Replace("'", "''") & "'"
                 End If
                 If Not (txtProdSubGroup.Text = "") Then
-                    sl = txtProdSubGroup.Text
-                    sl = sl.Replace("*", "%")
-                    wh &= " AND sg.[description] LIKE '" & sl.Replace("'", "''") & "'"
+                    pattern = txtProdSubGroup.Text
+                    pattern = pattern.Replace("*", "%")
+                    filters &= " AND sg.[description] LIKE '" & pattern.Replace("'", "''") & "'"
                 End If
                 If Not (txtProdName.Text = "") Then
-                    sl = txtProdName.Text
-                    sl = sl.Replace("*", "%")
+                    pattern = txtProdName.Text
+                    pattern = pattern.Replace("*", "%")
                     ' Name, warehouse and location get a trailing %, so they match on a prefix.
                     ' Group and subgroup match exactly unless the user types *.
-                    wh &= " AND gp.[desc] LIKE '" & sl.Replace("'", "''") & "%'"
+                    filters &= " AND gp.[desc] LIKE '" & pattern.Replace("'", "''") & "%'"
                 End If
                 If Not (txtProdWarehouse.Text = "") Then
-                    sl = txtProdWarehouse.Text
-                    sl = sl.Replace("*", "%")
-                    wh &= " AND sl2.[storename] LIKE '" & sl.Replace("'", "''") & "%'"
+                    pattern = txtProdWarehouse.Text
+                    pattern = pattern.Replace("*", "%")
+                    filters &= " AND sl2.[storename] LIKE '" & pattern.Replace("'", "''") & "%'"
                 End If
                 If Not (txtProdLocation.Text = "") Then
-                    sl = txtProdLocation.Text
-                    sl = sl.Replace("*", "%")
-                    wh &= " AND sl2.[locname] LIKE '" & sl.Replace("'", "''") & "%'"
+                    pattern = txtProdLocation.Text
+                    pattern = pattern.Replace("*", "%")
+                    filters &= " AND sl2.[locname] LIKE '" & pattern.Replace("'", "''") & "%'"
                 End If
 
-                sql1 = sql1.Replace("{WHERE}", wh)
+                sql = sql.Replace("{WHERE}", filters)
 
-                Dim ds As DataSet = _Mamut.ExecSql(sql1, "Product")
+                Dim ds As DataSet = _Mamut.ExecSql(sql, "Product")
 
 
                 If cbProdInStock.Checked Then
                     Dim dr As DataRow()
-                    Dim ds2 As New DataSet
 
                     ' A product with no storage link has a null PåLager, and it is excluded here
                     ' along with stock of 0 or less.
@@ -572,7 +566,6 @@ Partial Public Class MainForm
 
                     Dim di As DataTable
                     Dim drow As DataRow
-                    di = New DataTable()
                     ' The rows are copied into a clone, because a DataRow can belong to only one
                     ' table.
                     di = ds.Tables(0).Clone

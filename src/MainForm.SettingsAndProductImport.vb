@@ -139,7 +139,7 @@ Partial Public Class MainForm
                 ' Only the header line is used here. Its fields become the column labels, and any
                 ' field past the fourteenth is ignored. At least one line besides the header is
                 ' needed before the mapping page opens.
-                Me.ProductImportLines = MyLines.Split(Chr(13))
+                Me.ProductImportLines = MyLines.Split(ControlChars.Cr)
                 ResetProdMapLabels()
                 If Me.ProductImportLines.Length > 1 Then
                     Dim FirstLine As String = ProductImportLines(0)
@@ -478,7 +478,7 @@ Partial Public Class MainForm
             If Me.cbAnsi.Checked Then
                 Dim str As String
                 str = Tools.GetFileContentToUTF8(Me.ProductImportFileName)
-                Me.ProductImportLines = str.Split(Chr(13))
+                Me.ProductImportLines = str.Split(ControlChars.Cr)
             End If
             Dim ProductList As New ArrayList
             Dim MyFields As String()
