@@ -1,6 +1,5 @@
 Imports System.IO
 
-Imports SyneVia.ValidateMessage
 Imports System.Drawing
 Imports System.Windows.Forms
 
@@ -60,7 +59,7 @@ Partial Public Class MainForm
             End If
             If FBD.ShowDialog() = DialogResult.OK Then
                 If IO.Directory.Exists(FBD.SelectedPath) Then
-                    Dim s As String = FBD.SelectedPath.ToString
+                    Dim s As String = FBD.SelectedPath
                     ' The chosen folder goes through FixPath before it is stored, like the other
                     ' scanner paths.
                     s = Tools.FixPath(s)
@@ -123,9 +122,7 @@ Partial Public Class MainForm
             Me.ImportLines.DataSource = Nothing 'binding to Nothing
             Me.ImportLines.Update()
             Dim MyLines As String
-            Dim MyValues As String()
             Dim OpenFileDialog1 As New OpenFileDialog()
-            Dim arrList As New ArrayList
             OpenFileDialog1.InitialDirectory = Tools.RootPath
             OpenFileDialog1.Filter = "Alle Filer (*.*)|*.*|Lagrede filer (*.imp)|*.imp"
             OpenFileDialog1.FilterIndex = 1
@@ -202,6 +199,7 @@ Partial Public Class MainForm
         Catch ex As Exception
             Tools.Log("!! MainForm::ProductExists >> " & ex.Message)
         End Try
+        Return False
     End Function
 
     Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
@@ -213,7 +211,6 @@ Partial Public Class MainForm
             initialLinecnt = Me.ImportLines.RowCount
             Me.ProgressBar1.Maximum = Me.ImportLines.RowCount
             Me.ImportLines.FirstDisplayedScrollingRowIndex = 0
-            cnt = 0
             ' The loop stops one short of RowCount, so the last grid row is never checked or
             ' coloured.
             For cnt = 0 To importLineCnt - 2
@@ -394,7 +391,6 @@ Partial Public Class MainForm
                 initialLinecnt = Me.ImportLines.RowCount
                 Me.ProgressBar1.Maximum = Me.ImportLines.RowCount
                 Me.ImportLines.FirstDisplayedScrollingRowIndex = 0
-                cnt = 0
                 ' Same range as the check loop: the last grid row is not sent to UpdateProduct.
                 For cnt = 0 To importLineCnt - 2
                     Me.ImportLines.Rows(cnt).DefaultCellStyle.BackColor = Color.White
@@ -476,8 +472,7 @@ Partial Public Class MainForm
             ' replaces the lines loaded when it was opened. ProductImportFileName must still point
             ' to that file.
             If Me.cbAnsi.Checked Then
-                Dim str As String
-                str = Tools.GetFileContentToUTF8(Me.ProductImportFileName)
+                Dim str As String = Tools.GetFileContentToUTF8(Me.ProductImportFileName)
                 Me.ProductImportLines = str.Split(ControlChars.Cr)
             End If
             Dim ProductList As New ArrayList
@@ -514,44 +509,41 @@ Partial Public Class MainForm
                     Dim Grp As Integer = GetColIndex("GRUPPE")
                     Dim SubGrp As Integer = GetColIndex("UNDERGRUPPE")
                     If PrNum >= 0 Then
-                        fPrNum = MyFields(PrNum).ToString.Trim
+                        fPrNum = MyFields(PrNum).Trim
                     End If
                     If Ean >= 0 Then
-                        fEan = MyFields(Ean).ToString.Trim
+                        fEan = MyFields(Ean).Trim
                     End If
                     If Desc >= 0 Then
-                        fDesc = MyFields(Desc).ToString.Trim
+                        fDesc = MyFields(Desc).Trim
                     End If
                     If PrIn >= 0 Then
-                        fPrIn = MyFields(PrIn).ToString.Trim
+                        fPrIn = MyFields(PrIn).Trim
                     End If
                     If PrOut >= 0 Then
-                        fPrOut = MyFields(PrOut).ToString.Trim
+                        fPrOut = MyFields(PrOut).Trim
                     End If
                     If uUnit >= 0 Then
-                        fUnit = MyFields(uUnit).ToString.Trim
+                        fUnit = MyFields(uUnit).Trim
                     End If
                     If uUnitCount >= 0 Then
-                        fUnitCnt = MyFields(uUnitCount).ToString.Trim
+                        fUnitCnt = MyFields(uUnitCount).Trim
                     End If
                     If Grp >= 0 Then
-                        fGrp = MyFields(Grp).ToString.Trim
+                        fGrp = MyFields(Grp).Trim
                     End If
                     If SubGrp >= 0 Then
-                        fSubGrp = MyFields(SubGrp).ToString.Trim
+                        fSubGrp = MyFields(SubGrp).Trim
                     End If
                     ' The header line, which gave the mapping its labels, and lines without a
                     ' product number are skipped, including the empty text after a final line break.
                     If fPrNum <> "" And lineCnt > 1 Then
-                        Dim pPriceIn As Decimal = -1
-                        Dim pPriceOut As Decimal = -1
-                        Dim pCntUnit As Decimal = -1
                         ' The separator typed in txtPIDec is swapped for "." before parsing. With
                         ' "," as separator, "12,50" becomes "12.50". An empty or unparsable field
                         ' gives -1, which UpdateProduct then ignores.
-                        pPriceIn = Tools.StrToDecDef(fPrIn.Trim.Replace(Me.txtPIDec.Text.Trim, "."), -1)
-                        pPriceOut = Tools.StrToDecDef(fPrOut.Trim.Replace(Me.txtPIDec.Text.Trim, "."), -1)
-                        pCntUnit = Tools.StrToDecDef(fUnitCnt.Trim.Replace(Me.txtPIDec.Text.Trim, "."), -1)
+                        Dim pPriceIn As Decimal = Tools.StrToDecDef(fPrIn.Trim.Replace(Me.txtPIDec.Text.Trim, "."), -1)
+                        Dim pPriceOut As Decimal = Tools.StrToDecDef(fPrOut.Trim.Replace(Me.txtPIDec.Text.Trim, "."), -1)
+                        Dim pCntUnit As Decimal = Tools.StrToDecDef(fUnitCnt.Trim.Replace(Me.txtPIDec.Text.Trim, "."), -1)
                         ProductList.Add(New ImportLine(fPrNum, fEan, fDesc, pPriceIn, pPriceOut, fUnit, pCntUnit, fGrp, fSubGrp))
                     End If
 
@@ -581,8 +573,7 @@ Partial Public Class MainForm
             dt.Columns.Add("SubGroupId", GetType(Integer))
             ShowMessage("Data puttes i datasett")
             For Each pLine As ImportLine In ProductList
-                Dim dr As DataRow
-                dr = dt.NewRow
+                Dim dr As DataRow = dt.NewRow
                 dr(0) = pLine.ProductNumber
                 dr(1) = pLine.Ean
                 dr(2) = pLine.Description
@@ -640,7 +631,7 @@ Partial Public Class MainForm
             End If
             If FBD.ShowDialog() = DialogResult.OK Then
                 If IO.Directory.Exists(FBD.SelectedPath) Then
-                    Dim s As String = FBD.SelectedPath.ToString
+                    Dim s As String = FBD.SelectedPath
                     s = Tools.FixPath(s)
                     txtHtPathWarehouse.Text = s
                 End If
