@@ -26,7 +26,6 @@ Partial Public Class MainForm
             Dim myStream As String
             Dim openFileDialog1 As New OpenFileDialog
 
-            Dim _HTProductsStock As New ArrayList
 
             openFileDialog1.InitialDirectory = HtPathTelling
             openFileDialog1.Filter = "Alle Filer (*.*)|*.*|Lagrede filer (*.inp)|*.inp"
@@ -166,7 +165,6 @@ Partial Public Class MainForm
             ProgressBar2.Maximum = CountGLines.RowCount
             CountGLines.FirstDisplayedScrollingRowIndex = 0
 
-            y = 0
             ' The last grid row is never treated as a count line, here or in the other loops of
             ' this form.
             For y = 0 To antlines - 2
@@ -204,7 +202,6 @@ Partial Public Class MainForm
             ' Only a pass that runs to the end sets this flag; an exception inside the loop leaves
             ' it unset.
             CountValidated = True
-            Exit Sub
         Catch ex As Exception
             ExceptToLog(ex, "MainForm", "ValidateCount", "")
         End Try
@@ -230,7 +227,6 @@ Partial Public Class MainForm
                     ProgressBar2.Maximum = CountGLines.RowCount
                     CountGLines.FirstDisplayedScrollingRowIndex = 0
 
-                    y = 0
                     For y = 0 To antlines - 2
                         Dim RowData As DataGridViewRow
                         RowData = CountGLines.Rows(y)
@@ -303,7 +299,6 @@ Partial Public Class MainForm
                     ProgressBar2.Value = 0
                     ' Any further update needs a new validation pass.
                     CountValidated = False
-                    Exit Sub
                 End If
             Else
                 MessageBox.Show("Dataene er ikke validert siden lager har blitt endret")
@@ -320,35 +315,32 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub Button43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button43.Click
         Try
-            Dim openFileDialog1 As New SaveFileDialog
+            Dim saveFileDialog1 As New SaveFileDialog
 
-            openFileDialog1.InitialDirectory = HtPathTelling
-            openFileDialog1.Filter = "Tellefiler (*.inp)|*.inp"
-            openFileDialog1.FilterIndex = 1
+            saveFileDialog1.InitialDirectory = HtPathTelling
+            saveFileDialog1.Filter = "Tellefiler (*.inp)|*.inp"
+            saveFileDialog1.FilterIndex = 1
 
-            openFileDialog1.ShowDialog()
+            saveFileDialog1.ShowDialog()
 
             ' The file name stays empty when the dialog is cancelled, so nothing is written in
             ' that case.
-            If openFileDialog1.FileName.CompareTo("") <> 0 Then
+            If saveFileDialog1.FileName.CompareTo("") <> 0 Then
 
                 Dim result As String = ""
                 Dim antlines As Integer
-                Dim iter As Integer
                 Dim i As Integer
 
 
                 antlines = CountGLines.RowCount
-                iter = CountGLines.RowCount
 
-                i = 0
                 For i = 0 To antlines - 2
                     Dim RowData As DataGridViewRow
                     RowData = CountGLines.Rows(i)
                     result = result & "T;" & RowData.Cells(3).Value.ToString & ";" & RowData.Cells(1).Value.ToString & ";" & RowData.Cells(5).Value.ToString & ";;;" & vbNewLine
                 Next 'End for all lines
 
-                SetFileContent(openFileDialog1.FileName, result)
+                SetFileContent(saveFileDialog1.FileName, result)
 
             End If
         Catch ex As Exception
@@ -359,39 +351,36 @@ Partial Public Class MainForm
     Private Sub SaveCountCombo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveCountCombo.SelectedIndexChanged
         ' Index 0 is the resting choice. Index 1 saves a count file and index 2 saves a report
         ' with a header line.
-        Dim count As Integer = SaveCountCombo.SelectedIndex
+        Dim choice As Integer = SaveCountCombo.SelectedIndex
 
-        If count > 0 Then
+        If choice > 0 Then
             Dim i As Integer
 
-            Select Case count
+            Select Case choice
                 Case 1
                     Try
-                        Dim openFileDialog1 As New SaveFileDialog
+                        Dim saveFileDialog1 As New SaveFileDialog
 
-                        openFileDialog1.InitialDirectory = HtPathTelling
-                        openFileDialog1.Filter = "Tellefiler (*.inp)|*.inp"
-                        openFileDialog1.FilterIndex = 1
+                        saveFileDialog1.InitialDirectory = HtPathTelling
+                        saveFileDialog1.Filter = "Tellefiler (*.inp)|*.inp"
+                        saveFileDialog1.FilterIndex = 1
 
-                        openFileDialog1.ShowDialog()
+                        saveFileDialog1.ShowDialog()
 
-                        If openFileDialog1.FileName.CompareTo("") <> 0 Then
+                        If saveFileDialog1.FileName.CompareTo("") <> 0 Then
 
                             Dim result As String = ""
                             Dim antlines As Integer
-                            Dim iter As Integer
 
                             antlines = CountGLines.RowCount
-                            iter = CountGLines.RowCount
 
-                            i = 0
                             For i = 0 To antlines - 2
                                 Dim RowData As DataGridViewRow
                                 RowData = CountGLines.Rows(i)
                                 result = result & "T;" & RowData.Cells(3).Value.ToString & ";" & RowData.Cells(1).Value.ToString & ";" & RowData.Cells(5).Value.ToString & ";;;" & vbNewLine
                             Next 'End for all lines
 
-                            SetFileContent(openFileDialog1.FileName, result)
+                            SetFileContent(saveFileDialog1.FileName, result)
 
                         End If
                     Catch ex As Exception
@@ -399,24 +388,21 @@ Partial Public Class MainForm
                     End Try
                 Case 2
                     Try
-                        Dim openFileDialog1 As New SaveFileDialog
+                        Dim saveFileDialog1 As New SaveFileDialog
 
-                        openFileDialog1.InitialDirectory = BakPath
-                        openFileDialog1.Filter = "Rapport (*.csv)|*.csv"
-                        openFileDialog1.FilterIndex = 1
+                        saveFileDialog1.InitialDirectory = BakPath
+                        saveFileDialog1.Filter = "Rapport (*.csv)|*.csv"
+                        saveFileDialog1.FilterIndex = 1
 
-                        openFileDialog1.ShowDialog()
+                        saveFileDialog1.ShowDialog()
 
-                        If openFileDialog1.FileName.CompareTo("") <> 0 Then
+                        If saveFileDialog1.FileName.CompareTo("") <> 0 Then
 
                             Dim result As String = ""
                             Dim antlines As Integer
-                            Dim iter As Integer
 
                             antlines = CountGLines.RowCount
-                            iter = CountGLines.RowCount
 
-                            i = 0
                             result = "T;Lokasjon;Produkt;På Lager;Beskrivelse;Nytt Antall;Avvik;" & vbNewLine
 
                             For i = 0 To antlines - 2
@@ -425,7 +411,7 @@ Partial Public Class MainForm
                                 result = result & "T;" & RowData.Cells(3).Value.ToString & ";" & RowData.Cells(1).Value.ToString & ";" & RowData.Cells(4).Value.ToString & ";" & RowData.Cells(2).Value.ToString & ";" & RowData.Cells(5).Value.ToString & ";" & RowData.Cells(6).Value.ToString & ";" & vbNewLine
                             Next 'End for all lines
 
-                            SetFileContent(openFileDialog1.FileName, result)
+                            SetFileContent(saveFileDialog1.FileName, result)
 
                         End If
                     Catch ex As Exception
