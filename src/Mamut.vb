@@ -206,7 +206,7 @@ Public Class Mamut
 
             Try
 
-                Dim rs As New ADODB.Recordset
+                Dim rs As ADODB.Recordset
                 Dim da As New RecordsetAdapter
 
                 ' Every query passes this same path and the same trailing arguments to
@@ -234,9 +234,8 @@ Public Class Mamut
     ''' executecommand reaches the caller.
     ''' </summary>
     Public Function ExecuteCommand(ByVal sql As String) As Boolean
-        Dim rv As Boolean = True
         Instance.executecommand(sql)
-        Return rv
+        Return True
     End Function
 
 #Region " Get Customer Number From Mamut "
@@ -295,7 +294,7 @@ Public Class Mamut
 
             Try
 
-                Dim rs As New ADODB.Recordset
+                Dim rs As ADODB.Recordset
                 Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
@@ -319,20 +318,19 @@ Public Class Mamut
 
 
     ''' <summary>
-    ''' Despite the parameter name, the value is matched against CUSTID, upper-cased. 0 means not
-    ''' found.
+    ''' The number is matched against CUSTID, upper-cased. 0 means not found.
     ''' </summary>
-    Public Function FindContactIdByNumber(ByVal Name As String) As Integer
+    Public Function FindContactIdByNumber(ByVal Number As String) As Integer
         Dim result As New DataSet
         Dim contid As Integer = 0
 
-        Dim sql As String = "SELECT contid FROM g_contac WHERE cont = 'True' AND CUSTID = '" & Replace(Name.ToUpper, "'", "''") & "'"
+        Dim sql As String = "SELECT contid FROM g_contac WHERE cont = 'True' AND CUSTID = '" & Replace(Number.ToUpper, "'", "''") & "'"
 
         If Me.Connected Then
 
             Try
 
-                Dim rs As New ADODB.Recordset
+                Dim rs As ADODB.Recordset
                 Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
@@ -369,7 +367,7 @@ Public Class Mamut
 
             Try
                 Log("FindContactIdByProject SQL = " & sql)
-                Dim rs As New ADODB.Recordset
+                Dim rs As ADODB.Recordset
                 Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
@@ -398,14 +396,14 @@ Public Class Mamut
     ''' </summary>
     Public Function FindOrderIdByNumber(ByVal Number As String) As Integer
         Dim result As New DataSet
-        Dim contid As Integer = 0
+        Dim linkid As Integer = 0
         Dim sql As String = "SELECT LINKID FROM G_ORDER WHERE ORDERID = '" & Replace(Number.ToUpper, "'", "''") & "'"
 
 
         If Me.Connected Then
 
             Try
-                Dim rs As New ADODB.Recordset
+                Dim rs As ADODB.Recordset
                 Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
@@ -414,7 +412,7 @@ Public Class Mamut
 
                 If result.Tables(0).Rows.Count > 0 Then
                     Dim dr As DataRow = result.Tables(0).Rows(0)
-                    contid = StrToIntDef(dr("LINKID").ToString, 0)
+                    linkid = StrToIntDef(dr("LINKID").ToString, 0)
                 End If
             Catch ex As Exception
                 Log("!! #Exception:Mamut:FindOrderIdByNumber >> " & ex.Message)
@@ -422,7 +420,7 @@ Public Class Mamut
 
         End If
 
-        Return contid
+        Return linkid
 
     End Function
 
@@ -441,7 +439,7 @@ Public Class Mamut
 
             Try
 
-                Dim rs As New ADODB.Recordset
+                Dim rs As ADODB.Recordset
                 Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
@@ -473,7 +471,7 @@ Public Class Mamut
         If (Connected) Then
             Try
 
-                Dim rs As New ADODB.Recordset
+                Dim rs As ADODB.Recordset
                 Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
@@ -502,7 +500,7 @@ Public Class Mamut
         If (Connected) Then
             Try
 
-                Dim rs As New ADODB.Recordset
+                Dim rs As ADODB.Recordset
                 Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
@@ -526,7 +524,7 @@ Public Class Mamut
 
         If Me.Connected Then
             Try
-                Dim rs As New ADODB.Recordset
+                Dim rs As ADODB.Recordset
                 Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
@@ -555,8 +553,8 @@ Public Class Mamut
 
                 Dim da As RecordsetAdapter
                 Dim ds As DataSet
-                Dim str As String
-                Const loc As String = "PRODUCT"
+                Dim sql As String
+                Const tableName As String = "PRODUCT"
                 Dim strloc As String
                 Dim prodid As Integer
 
@@ -565,14 +563,14 @@ Public Class Mamut
                 prodid = StrToIntDef(Row.Cells(0).Value.ToString, 0)
                 strloc = MamutTrim(Row.Cells(3).Value.ToString)
 
-                Dim rs As New ADODB.Recordset
+                Dim rs As ADODB.Recordset
                 da = New RecordsetAdapter
 
-                str = "SELECT * FROM G_STORELINK WHERE FK_PRODUCT = '" & prodid.ToString & "' AND FK_STORE = '" & StoreId.ToString & "' AND LOCNAME='" & Replace(strloc, "'", "''") & "'"
-                Log("VALIDATE PRODUCT COUNT SQL: " & str)
-                rs = Instance.executequery(str, RootPath & "mamutout.xls", "ADORS", 1)
+                sql = "SELECT * FROM G_STORELINK WHERE FK_PRODUCT = '" & prodid.ToString & "' AND FK_STORE = '" & StoreId.ToString & "' AND LOCNAME='" & Replace(strloc, "'", "''") & "'"
+                Log("VALIDATE PRODUCT COUNT SQL: " & sql)
+                rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
 
-                da.Fill(ds, rs, loc)
+                da.Fill(ds, rs, tableName)
 
                 If ds.Tables(0).Rows.Count > 0 Then
                     result = True
@@ -617,7 +615,7 @@ Public Class Mamut
         If (Connected) Then
             Try
 
-                Dim rs As New ADODB.Recordset
+                Dim rs As ADODB.Recordset
                 Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
@@ -654,7 +652,7 @@ Public Class Mamut
         If (Connected) Then
             Try
 
-                Dim rs As New ADODB.Recordset
+                Dim rs As ADODB.Recordset
                 Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
@@ -687,7 +685,7 @@ Public Class Mamut
         If (Connected) Then
             Try
 
-                Dim rs As New ADODB.Recordset
+                Dim rs As ADODB.Recordset
                 Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
@@ -718,7 +716,7 @@ Public Class Mamut
         If (Connected) Then
             Try
                 Log("WAREHOUSE LOCATION SQL: " & sql)
-                Dim rs As New ADODB.Recordset
+                Dim rs As ADODB.Recordset
                 Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
@@ -748,7 +746,7 @@ Public Class Mamut
         If (Connected) Then
             Try
                 Log("WAREHOUSE LOCATION STOCK SQL: " & sql)
-                Dim rs As New ADODB.Recordset
+                Dim rs As ADODB.Recordset
                 Dim da As New RecordsetAdapter
 
                 rs = Instance.executequery(sql, RootPath & "mamutout.xls", "ADORS", 1)
