@@ -22,15 +22,12 @@ Public Class HTCountLine
     ''' </summary>
     Public Function CompareTo(ByVal obj As Object) As Integer Implements System.IComparable.CompareTo
         If Not TypeOf obj Is HTCountLine Then
-            Throw New Exception("Object is not HTLines_CountLines")
+            Throw New Exception("Object is not HTCountLine")
         End If
         Dim other As HTCountLine = CType(obj, HTCountLine)
 
         Dim compare As Integer
         compare = ProductNumber.CompareTo(other.ProductNumber)
-        If compare = 0 Then
-            compare = ProductNumber.CompareTo(other.ProductNumber)
-        End If
 
         Return compare
     End Function

@@ -1000,9 +1000,9 @@ Partial Public Class MainForm
         '
         Me.txtMamutInstance.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.InitializeComponentPart2()
-        Me.InitializeComponentPart3()
-        Me.InitializeComponentPart4()
+        Me.InitializeSettingsAndPrintPages()
+        Me.InitializeScannerAndImportPages()
+        Me.InitializeMappingAndCountPages()
     End Sub
 
 #End Region
