@@ -25,8 +25,8 @@ Partial Public Class MainForm
     Friend WithEvents cbDefLok As System.Windows.Forms.CheckBox
 
     ''' <summary>
-    ''' None of the fields below has an initializer. The object references start as Nothing and the
-    ''' Booleans start as False, so each one must be assigned before it is used.
+    ''' None of the fields below has an initializer. They start as Nothing, so each one must be
+    ''' assigned before it is used.
     ''' </summary>
     Public _Mamut As Mamut
     ''' <summary>
